@@ -1,0 +1,64 @@
+Partial Class frmWizard
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents _pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents _lblDescription As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _lblHeader As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _pnlEmailSettings As System.Windows.Forms.Panel
+    Friend WithEvents _lnkCreateCertificate As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
+    Friend WithEvents _lblSigFile As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _txtCertificate As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _lblCertificate As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _txtSigFile As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _pbSigInformation As System.Windows.Forms.PictureBox
+    Friend WithEvents _lblInformationText As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _lblInformation As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _pnlStep4 As System.Windows.Forms.Panel
+    Friend WithEvents _lblOverallStatus As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _lblCurrentProcess As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _pnlBottomProcess As System.Windows.Forms.Panel
+    Friend WithEvents _lnkWebsite As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
+    Friend WithEvents _lblAbout As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _btnCancelProcess As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents _pbTotalProgress As System.Windows.Forms.ProgressBar
+    Friend WithEvents _pbCurrentProgress As System.Windows.Forms.ProgressBar
+    Friend WithEvents _pnlStep3 As System.Windows.Forms.Panel
+    Friend WithEvents _lblPasswordNotification As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _pbPasswordWarning As System.Windows.Forms.PictureBox
+    Friend WithEvents _lblPasswordDescription As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _lblPassword As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _lblConfirmPassword As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _txtConfirmPassword As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _txtPassword As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _lblPasswordNotify As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _pnlStep2 As System.Windows.Forms.Panel
+    Friend WithEvents _txtEmailBody As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _chkSign As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents _pbWarning As System.Windows.Forms.PictureBox
+    Friend WithEvents _chkHideOutput As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents _chkObfuscateFilename As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents _lblOutput As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _txtOutput As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _pnlLine As System.Windows.Forms.Panel
+    Friend WithEvents _pnlStep1 As System.Windows.Forms.Panel
+    Friend WithEvents _btnClearItems As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents _pnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents _btnHelp As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents _btnCancel As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents _btnNext As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents _btnBack As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents _cmdOutputFile As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _cmdEmailBody As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _bsaCertificate As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdCertificate As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _bsaSigFile As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdSigFile As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _bsaEmailBody As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _bsaOutputFile As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _pnlBanner As System.Windows.Forms.Panel
+    Friend WithEvents _lblStep3 As System.Windows.Forms.Label
+    Friend WithEvents _lblStep2 As System.Windows.Forms.Label
+    Friend WithEvents _lblStep1 As System.Windows.Forms.Label
+    Friend WithEvents _lnkVirtualKeyboard As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
+
+End Class

@@ -1,0 +1,63 @@
+Imports ComponentFactory.Krypton.Toolkit
+Imports System.Resources
+Partial Class frmWizard
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+    Friend WithEvents _bsaClose2 As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _bsaClose1 As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdExpDateEnabled As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _lblEmailBody As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _bsaEBEnabled As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdEBEnabled As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _bsaKeyfile As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdKeyfile As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _bsaUSBDevice As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdUSB As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _btnAdvancedSettings As ComponentFactory.Krypton.Toolkit.KryptonDropButton
+    Friend WithEvents _ctxtMenu As ComponentFactory.Krypton.Toolkit.KryptonContextMenu
+    Friend WithEvents _kcmhCryptoLib As ComponentFactory.Krypton.Toolkit.KryptonContextMenuHeading
+    Friend WithEvents _kcmrbBlockCipher As ComponentFactory.Krypton.Toolkit.KryptonContextMenuRadioButton
+    Friend WithEvents _kcmrbStreamCipher As ComponentFactory.Krypton.Toolkit.KryptonContextMenuRadioButton
+    Friend WithEvents _kcmhModifySettings As ComponentFactory.Krypton.Toolkit.KryptonContextMenuHeading
+    Friend WithEvents KryptonContextMenuSeparator1 As ComponentFactory.Krypton.Toolkit.KryptonContextMenuSeparator
+    Friend WithEvents KryptonContextMenuItems1 As ComponentFactory.Krypton.Toolkit.KryptonContextMenuItems
+    Friend WithEvents _kcmisModifySettings As ComponentFactory.Krypton.Toolkit.KryptonContextMenuItems
+    Friend WithEvents _kcmiModifySettings As ComponentFactory.Krypton.Toolkit.KryptonContextMenuItem
+    Friend WithEvents _bsaAdvancedSettings As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdAdvancedSettings As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _kcmsTools As ComponentFactory.Krypton.Toolkit.KryptonContextMenuSeparator
+    Friend WithEvents _pnlOTP As System.Windows.Forms.Panel
+    Friend WithEvents _lblBackupKeyfileCreation As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _txtBackupOTP As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _bsaBackupKeyfile As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdBrowseOTP As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _rbExistingKeyfile As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents _rbCreateKeyfile As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents _lblOTPNotification As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _pbOTPWarning As System.Windows.Forms.PictureBox
+    Friend WithEvents _lblOTPDescription As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _txtExistingKeyfile As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _bsaUseOTP As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdUseOTP As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _txtCreateKeyfile As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents _bsaBrowseOTP As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _bsaBackupInformation As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _cmdBackupInformation As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _lblNOT As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _pbIcon As System.Windows.Forms.PictureBox
+    Friend WithEvents _bsaKeyfile1 As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _bsaUSBDevice1 As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _lblWarning As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _pnlTop1 As System.Windows.Forms.Panel
+    Friend WithEvents _pbIcon1 As System.Windows.Forms.PictureBox
+    Friend WithEvents _lblStatus As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _lblDescription1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _lbFiles As ComponentFactory.Krypton.Toolkit.KryptonListBox
+    Friend WithEvents _lblDDDescription As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _lblDDHeader As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents _btnClearSelected As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents _pbDDImg As System.Windows.Forms.PictureBox
+    Friend WithEvents _pnlDD As System.Windows.Forms.Panel
+    Friend WithEvents _cmdAbout As ComponentFactory.Krypton.Toolkit.KryptonCommand
+    Friend WithEvents _bsaAbout As ComponentFactory.Krypton.Toolkit.ButtonSpecAny
+    Friend WithEvents _pbGradient1 As System.Windows.Forms.PictureBox
+End Class

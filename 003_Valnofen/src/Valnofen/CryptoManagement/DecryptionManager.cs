@@ -1,0 +1,182 @@
+using System;
+using System.IO;
+using Org.BouncyCastle.Crypto;
+using Org.BouncyCastle.Crypto.Engines;
+using BlockCipher;
+using BCSK_Cryptography;
+using SCSK_Cryptography;
+using Org.BouncyCastle.Crypto.Paddings;
+using CDBDecompiler;
+
+namespace Valnofen.CryptoManagement
+{
+    /// <summary>
+    ///     Contains the API methods for encryption and decryption.
+    /// </summary>
+    public class DecryptionManager
+    {
+        string _filename;
+        Object _key;
+        uint _cdbl;
+        BCSK_Cryptography.BCSK_Cryptography bcEngine;
+        SCSK_Cryptography.SCSK_Cryptography scEngine;
+        bool _blockcipher = true;
+
+        /// <summary>
+        ///     Constructor for decryptor object.
+        /// </summary>
+        /// <param name="Key">Either a byte[] or a string containing the key to use for encryption.</param>
+        public DecryptionManager(Object Key)
+        {
+            _key = Key;
+        }
+
+        void AdjustKey(ref byte[] Key, ref byte[] IV, ushort KeyLength, ushort IVLengnth)
+        {
+            byte[] operationKey = new byte[KeyLength];
+            for (int i = 0; i < KeyLength; i++) operationKey[i] = Key[i];
+            Key = operationKey;
+            byte[] operationIV = new byte[IVLengnth];
+            for (int i = 0; i < IVLengnth; i++) operationIV[i] = IV[i];
+            IV = operationIV;
+        }
+
+        /// <summary>
+        ///     Synchronously Initializes the ciphertext for decryption.
+        /// </summary>
+        /// <param name="Filename">Source file path to initialize.</param>
+        public void Initialize(FileInfo Filename)
+        {
+            _filename = Filename.FullName;
+
+            byte bc = 0, cm = 0, ps = 0;
+            ushort kl = 0;
+            Object pw = _key;
+            byte[] key = null, iv = null;
+            _cdbl = RetrieveCDB(ref bc, ref cm, ref ps, ref kl, ref key, ref iv, pw, _filename);
+
+            _blockcipher = DetermineEngineType(bc);
+
+            if (_blockcipher)
+            {
+                BlockCipher.BlockCipher cdb_decompiled = new BlockCipher.BlockCipher(bc, cm, ps);
+                var _engine = cdb_decompiled.CreateCipher();
+                bcEngine = new BCSK_Cryptography.BCSK_Cryptography(_engine);
+                AdjustKey(ref key, ref iv, kl, (ushort) _engine.GetBlockSize());
+                bcEngine.InitializeKey(false, key, iv);
+            }
+            else
+            {
+                bc = (byte)(bc - 20);
+                StreamCipher.StreamCipher cdb_decompiled = new StreamCipher.StreamCipher(bc);
+                var _engine = cdb_decompiled.CreateCipher();
+                scEngine = new SCSK_Cryptography.SCSK_Cryptography(_engine);
+                AdjustKey(ref key, ref iv, kl, GetIVSize(_engine));
+                scEngine.InitializeKey(false, key, iv);
+            }
+        }
+
+        ushort GetIVSize(IStreamCipher sc)
+        {
+            switch (sc.AlgorithmName)
+            {
+                case "HC-128":
+                    return 1024;
+                case "HC-256":
+                    return 1024;
+                case "RC4":
+                    return 0;
+                case "VMPC":
+                    return 768;
+                case "VMPC-KSA3":
+                    return 768;
+                case "ISAAC":
+                    return 0;
+                case "Salsa20":
+                    return 8;
+                default:
+                    return 0;
+            }
+        }
+
+        bool DetermineEngineType(byte cipher)
+        {
+            if (cipher > 19) return false;
+            return true;
+        }
+
+        /// <summary>
+        ///     Asynchronously decrypts a ciphertext in a CDB compatible file.
+        /// </summary>
+        /// <param name="Output">Destination output file.</param>
+        public void RunOperation(FileInfo Output)
+        {
+            FileInfo encryptedfile = new FileInfo(_filename);
+
+            if (_blockcipher)
+            {
+                bcEngine.PerfromCipher(encryptedfile, Output, _cdbl);
+            }
+            if (!_blockcipher)
+            {
+                scEngine.PerfromCipher(encryptedfile, Output, _cdbl);
+            }
+        }
+
+        uint RetrieveCDB(ref byte bc, ref byte cm, ref byte ps, ref ushort kl, ref byte[] key, ref byte[] iv, Object pw, string filename)
+        {
+            FileInfo f = new FileInfo(filename);
+            int bufsize = (1024 * 8);
+            byte[] cdb = new byte[bufsize];
+            using (var fs = new FileStream(filename, FileMode.Open))
+            {
+                if (bufsize > f.Length)
+                {
+                    bufsize = (int)f.Length;
+                    cdb = new byte[bufsize];
+                }
+
+                fs.Position = (f.Length - bufsize);
+                int numBytesToRead = bufsize;
+                int numBytesRead = 0;
+                do
+                {
+                    int n = fs.Read(cdb, numBytesRead, bufsize - numBytesRead);
+                    numBytesRead += n;
+                    numBytesToRead -= n;
+                } while (numBytesToRead > 0 && fs.Position != fs.Length);
+            }
+
+            Array.Reverse(cdb);
+
+            int de = 0;
+            int cursor = 0;
+            while (true)
+            {
+                if (cdb[cursor] == 0x80) break;
+                de = de + (cdb[cursor]);
+                cursor++;
+            }
+
+            cursor++;
+            while (true)
+            {
+                if (cdb[cursor] == 0x80) break;
+                cursor++;
+            }
+
+            cursor++;
+            long length = de + cursor;
+            byte[] temp = new byte[length];
+            for (int i = 0; i < temp.Length; i++) temp[i] = cdb[i];
+            cdb = new byte[length];
+            cdb = temp;
+            Array.Reverse(cdb);
+
+            CDBDecompiler.CDBDecompiler ddm = new CDBDecompiler.CDBDecompiler(cdb, pw);
+            ddm.Decompile(ref bc, ref cm, ref ps, ref kl, ref key, ref iv);
+
+            return (uint)length;
+        }
+    }
+}

@@ -1,0 +1,241 @@
+using StreamCipher;
+using System;
+using System.IO;
+using System.Runtime.CompilerServices;
+using System.Security.Cryptography;
+
+namespace Valnofen.CryptoManagement
+{
+    /// <summary>
+    /// Provides high-level access to symmetric stream encryption functions.
+    /// </summary>
+    public class SC_Management
+    {
+        private object _key;
+        private byte[] IV;
+        private byte[] Key;
+        private byte[] _iv;
+        private ushort _keylength;
+        private byte[] _cdb;
+        private SCSK_Cryptography.SCSK_Cryptography scEngine;
+        private FileInfo _output;
+        /// <summary>
+        /// Gets or sets the stream cipher algorithm for use when encrypting or decrypting.
+        /// </summary>
+        public StreamCipherEngine EncryptionAlgorithm = StreamCipherEngine.Salsa20;
+        /// <summary>
+        /// Initializes a new instance of the SC_Management class and sets the user password or key.
+        /// </summary>
+        /// <param name="Key">Specify the key or password to use for securing the data. This value may be a byte array (byte[] type) or a string (String type).</param>
+        public SC_Management(object Key, byte[] IV = null)
+        {
+            if (Key.GetType() != typeof(byte[]) && Key.GetType() != typeof(string))
+            {
+                throw new Org.BouncyCastle.Security.InvalidParameterException("The \"Key\" parameter must be a string or a byte[] data type.");
+            }
+            _key = Key;
+            if (IV == null)
+            {
+                var x = new byte[8];
+                IV = x;
+            }
+            _iv = IV;
+        }
+
+        public void GenerateKey(HashAlgorithm KeyGenerator, uint Iterations, uint SaltLength, ushort KeyLength)
+        {
+            if (SaltLength > 2048)
+            {
+                throw new CryptographyException("The salt length must not be larger than 2048 bytes long.");
+            }
+            byte encalgo = (byte)EncryptionAlgorithm;
+            byte ivoption = 0;
+            byte hashalgo = (byte)KeyGenerator;
+            byte login = 0;
+            _keylength = KeyLength;
+            var itr = Iterations;
+            var slt = SaltLength;
+            var kld = _key;
+            var x = new CDBCompiler.CDBCompiler((byte)(encalgo + 20), ivoption, hashalgo, login, _keylength, itr, slt, kld);
+            _cdb = x.Compile(ref IV, ref Key);
+        }
+
+        /// <summary>
+        /// Cuts the Key and IV bytes down to the specified lengths.
+        /// </summary>
+        private void AdjustKey(ushort KeyLength, ushort IVLengnth)
+        {
+            var l = new byte[(int)KeyLength];
+            int x;
+            for (x = 0; x < KeyLength; x++)
+            {
+                l[x] = Key[x];
+            }
+            Key = l;
+            var l2 = new byte[IVLengnth];
+            for (int x2 = 0; x2 < IVLengnth; x2++)
+            {
+                l2[x2] = IV[x2];
+            }
+
+            IV = l2;
+        }
+
+        private void XorIVs()
+        {
+            for (int i = 0; i < IV.Length; i++)
+            {
+                IV[i] = (byte)(IV[i] ^ _iv[i % _iv.Length]);
+            }
+        }
+
+        private bool KeySizeValid()
+        {
+            switch ((byte)EncryptionAlgorithm)
+            {
+                case 0: //RC4
+                    if (_keylength <= 2048 && _keylength >= 40 && _keylength % 8 == 0)
+                        return true;
+                    else
+                        return false;
+                case 1: //HC-128
+                    if (_keylength == 128)
+                        return true;
+                    else
+                        return false;
+                case 2: //HC-256
+                    if (_keylength == 256)
+                        return true;
+                    else
+                        return false;
+                case 3: //VMPC
+                    if (_keylength <= 6144 && _keylength >= 8 && _keylength % 8 == 0)
+                        return true;
+                    else
+                        return false;
+                case 4: //VMPC-KSA3
+                    if (_keylength <= 6144 && _keylength >= 8 && _keylength % 8 == 0)
+                        return true;
+                    else
+                        return false;
+                case 5: //ISAAC
+                    if (_keylength <= 8192 && _keylength >= 32 && _keylength % 8 == 0)
+                        return true;
+                    else
+                        return false;
+                default: //Salsa20
+                    if (_keylength <= 8192 && _keylength >= 128 && _keylength % 8 == 0)
+                        return true;
+                    else
+                        return false;
+            }
+        }
+
+        /// <summary>
+        /// Initializes the encryption engine.
+        /// </summary>
+        public void Initialize()
+        {
+            if (!KeySizeValid()) {
+                throw new CryptographyException("The specified key size requested is not valid. Please read the documentation for information on legal keysizes.");
+            }
+            var sc = new StreamCipher.StreamCipher((byte)EncryptionAlgorithm);
+            var x = sc.CreateCipher();
+            scEngine = new SCSK_Cryptography.SCSK_Cryptography(x, _cdb);
+            AdjustKey((ushort)(_keylength / 8), GetIVSize(x));
+            XorIVs();
+            scEngine.InitializeKey(true, Key, IV);
+        }
+
+        /// <summary>
+        /// Runs the encryption operation using the chosen settings.
+        /// </summary>
+        /// <param name="Input">Input target</param>
+        /// <param name="Output">Output target</param>
+        public void RunOperation(FileInfo Input, FileInfo Output)
+        {
+            _output = Output;
+            scEngine.PerfromCipher(Input, Output, 0);
+        }
+
+        private ushort GetIVSize(Org.BouncyCastle.Crypto.IStreamCipher sc)
+        {
+            switch (sc.AlgorithmName)
+            {
+                case "HC-128":
+                    return 1024;
+                case "HC-256":
+                    return 1024;
+                case "RC4":
+                    return 0;
+                case "VMPC":
+                    return 768;
+                case "VMPC-KSA3":
+                    return 768;
+                case "ISAAC":
+                    return 0;
+                case "Salsa20":
+                    return 8;
+                default:
+                    return 0;
+            }
+        }
+
+        private uint RetrieveCDB(ref byte bc, ref byte cm, ref byte ps, ref ushort kl, ref byte[] key, ref byte[] iv, object pw, string filename)
+        {
+            var f = new FileInfo(filename);
+            int blocksize = 4096;
+            var ba = new byte[blocksize];
+            int readblock;
+            using (var fs = new FileStream(filename, FileMode.Open))
+            {
+                if (blocksize > f.Length)
+                {
+                    blocksize = (int)f.Length;
+                    ba = new byte[blocksize];
+                }
+                fs.Position = f.Length - blocksize;
+                readblock = 0;
+
+                do
+                {
+                    readblock = readblock + fs.Read(ba, readblock, blocksize - readblock);
+                } while (readblock != blocksize && fs.Position != fs.Length);
+            }
+
+            Array.Reverse(ba);
+            int i1 = 0; int j1 = 0;
+            while (true)
+            {
+                if (ba[j1] == 128)
+                    break;
+
+                i1 = i1 + (byte)ba[j1];
+                j1++;
+            }
+
+            j1++;
+            while (true)
+            {
+                if (ba[j1] == 128)
+                    break;
+                j1++;
+            }
+            j1++;
+            long endpoint = i1 + j1;
+            var ba1 = new byte[endpoint];
+            int k2;
+            for (k2 = 0; k2 < ba1.Length; k2++)
+            {
+                ba1[k2] = ba[k2];
+            }
+
+            ba = new byte[endpoint];
+            ba = ba1;
+            Array.Reverse(ba);
+            var x = new CDBDecompiler.CDBDecompiler(ba, pw);
+            x.Decompile(ref bc, ref cm, ref ps, ref kl, ref key, ref iv);
+            return (uint)endpoint;
+        }
+    }
+}
