@@ -92,7 +92,7 @@ namespace Valnofen.CryptoManagement
 
         bool CipherModeValid(byte b)
         {
-            if (b == (byte)BlockCipherEngine.AES || b == (byte)BlockCipherEngine.AESLightWeight || b == (byte)BlockCipherEngine.Camellia || b == (byte)BlockCipherEngine.CamelliaLightWeight || b == (byte)BlockCipherEngine.Cast6 || b == (byte)BlockCipherEngine.NOEKEON || b == (byte)BlockCipherEngine.RC6 || b == (byte)BlockCipherEngine.SEED || b == (byte)BlockCipherEngine.Serpent || b == (byte)BlockCipherEngine.Twofish)
+            if (b == (byte)BlockCipherEngine.AES || b == (byte)BlockCipherEngine.AESLite || b == (byte)BlockCipherEngine.Camellia || b == (byte)BlockCipherEngine.CamelliaLite || b == (byte)BlockCipherEngine.CAST6 || b == (byte)BlockCipherEngine.Noekeon || b == (byte)BlockCipherEngine.RC6 || b == (byte)BlockCipherEngine.SEED || b == (byte)BlockCipherEngine.Serpent || b == (byte)BlockCipherEngine.Twofish)
 
                 if ((byte)BlockCipherMode.GOFB == (byte)CipherMode)
                     return false;
