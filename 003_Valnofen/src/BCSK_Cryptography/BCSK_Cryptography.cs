@@ -67,13 +67,13 @@ namespace BCSK_Cryptography
         {
             string exceptionmessage = null;
 
+            StatusManager.ProgressValue = 0;
+            StatusManager.Status = "Encrypting Data";
+            StatusManager.Complete = false;
             var encryption = new Thread(delegate()
             {
                 try
                 {
-                    StatusManager.ProgressValue = 0;
-                    StatusManager.Status = "Encrypting Data";
-                    StatusManager.Complete = false;
 
                     var bufSize = 4*1024; // Buffer size, import to test speed.
                     var bufByte = new byte[bufSize];

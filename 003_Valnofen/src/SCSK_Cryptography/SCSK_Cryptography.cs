@@ -77,13 +77,13 @@ namespace SCSK_Cryptography
         {
             string exceptionmessage = null;
 
+            StatusManager.ProgressValue = 0;
+            StatusManager.Status = "Encrypting Data";
+            StatusManager.Complete = false;
             Thread encryption = new Thread(delegate()
             {
                 try
                 {
-                    StatusManager.ProgressValue = 0;
-                    StatusManager.Status = "Encrypting Data";
-                    StatusManager.Complete = false;
 
                     const int bufSize = 1024 * 4; // Buffer size, import to test speed.
                     byte[] bufByte = new byte[bufSize];
