@@ -252,13 +252,13 @@ Public Class frmAdvancedSettings
     Private Sub _cmdSave_Execute(sender As Object, e As EventArgs) Handles _cmdSave.Execute
         Try
             Dim LastSetting As New clsAppSettings(clsAppSettings.Config.PrivateFile)
-            ' SKT picks the branch here, while EnableDisable_SaveButton picks by SYK. Both hash
+            ' SYK picks the branch here, as in EnableDisable_SaveButton. Both hash
             ' boxes are stored under the single key HashAlgorithm_v4. Iterations and salt length
             ' are saved only outside zip mode.
-            If Zip = True Then
+            If frmWizard.ZipArchive = True Then
                 LastSetting.SaveSetting("ZipCSP", CStr(_cbxZCSP.SelectedIndex))
             Else
-                If SKT = False Then
+                If SYK = SymetricKeyType.BlockCipher Then
                     LastSetting.SaveSetting("CSP_v4", CStr(_cbxCSP_v4.SelectedIndex))
                     LastSetting.SaveSetting("HashAlgorithm_v4", CStr(_cbxHashAlgorithm_v4.SelectedIndex))
                     LastSetting.SaveSetting("CipherMode_v4", CStr(_cbxCipherMode_v4.SelectedIndex))
@@ -336,7 +336,7 @@ Public Class frmAdvancedSettings
     Private Sub EnableDisable_SaveButton()
         Try
             Dim LastSetting As New clsAppSettings(clsAppSettings.Config.PrivateFile)
-            If Zip = True Then
+            If frmWizard.ZipArchive = True Then
                 If Short.Parse(LastSetting.GetSetting("ZipCSP")) = _cbxZCSP.SelectedIndex And Short.Parse(LastSetting.GetSetting("CompressionLevel")) = _cbxCompressionLevel.SelectedIndex And Short.Parse(LastSetting.GetSetting("Method")) = _cbxMethod.SelectedIndex And Short.Parse(LastSetting.GetSetting("Split")) = _cbxSplit.SelectedIndex And Boolean.Parse(LastSetting.GetSetting("Delete")) = _chkDelete.Checked And Boolean.Parse(LastSetting.GetSetting("WipeFreeSpace")) = _chkWipeFreeSpace.Checked And Boolean.Parse(LastSetting.GetSetting("Overwrite")) = _chkOverwrite.Checked Then
                     _cmdSave.Enabled = False
                 Else
