@@ -26,6 +26,7 @@ Partial Public Class frmWizard
         _clsVersion = New clsVersion()
         _FullVersion = _clsVersion.CheckRegistered
         Apply_UserOptions()
+        ArrangeItems_step2()
         ' From here on a change of cipher type is the user's and is saved.
         ctol = False
         ' The paths frmStart gathered are listed as if they had been dropped on the list.
