@@ -27,7 +27,7 @@ Module modSign
             ChkSum = SHA512CSP_File(Input)
 
             Dim Block As String = Email & "#" & Fullname & "#" & ChkSum
-            Dim bf As Blowfish = New Blowfish("BLOWFISH_KEY_PLACEHOLDER")
+            Dim bf As Blowfish = New Blowfish("YOUR-SIGNATURE-KEY")
             Dim Block_enc As String = bf.encryptString(Block)
 
             If (File.Exists(Signature)) Then
@@ -53,7 +53,7 @@ Module modSign
             Block_enc = sr.ReadLine
             sr.Close()
 
-            Dim bf As Blowfish = New Blowfish("BLOWFISH_KEY_PLACEHOLDER")
+            Dim bf As Blowfish = New Blowfish("YOUR-SIGNATURE-KEY")
             Dim Block As String = bf.decryptString(Block_enc)
 
             Dim Email As String = Nothing

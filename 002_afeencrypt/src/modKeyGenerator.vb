@@ -41,4 +41,18 @@ Public Module modKeyGenerator
         Return Key
     End Function
 
+    ''' <summary>
+    ''' The Vernam cipher: Output is Input XOR the keyfile, byte by byte; the keyfile must be at
+    ''' least as long as Input. The same call encrypts and decrypts.
+    ''' </summary>
+    Public Sub VernamXor(ByVal Input As String, ByVal KeyfilePath As String, ByVal Output As String)
+        Dim Data As Byte() = IO.File.ReadAllBytes(Input)
+        Dim Pad As Byte() = IO.File.ReadAllBytes(KeyfilePath)
+        If Pad.Length < Data.Length Then Throw New IO.InvalidDataException("The keyfile is shorter than the file.")
+        For i As Integer = 0 To Data.Length - 1
+            Data(i) = Data(i) Xor Pad(i)
+        Next
+        IO.File.WriteAllBytes(Output, Data)
+    End Sub
+
 End Module
