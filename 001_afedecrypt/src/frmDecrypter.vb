@@ -75,6 +75,8 @@ Public Class frmDecrypter
         End Try
     End Sub
 
+    Private Const WrongKey As String = "The password, keyfile or USB token is wrong."
+
     ''' <summary>
     ''' Decrypts Input with the password, the keyfile and the USB token, composed as the encryptor
     ''' composes them (or, with a keyfile and no password, XORs it with the keyfile), extracts the
@@ -91,20 +93,24 @@ Public Class frmDecrypter
                 VernamXor(Input, Keyfile, Archive)
             Else
                 Dim dm As New DecryptionManager(ComposeKey(Password, Keyfile, USBToken))
-                dm.Initialize(New FileInfo(Input))
+                Try
+                    dm.Initialize(New FileInfo(Input))
+                Catch ex As Exception
+                    Throw New CryptographyException(WrongKey, ex)
+                End Try
                 dm.RunOperation(New FileInfo(Archive))
                 Do Until StatusManager.Complete
                     Threading.Thread.Sleep(20)
                     Application.DoEvents()
                 Loop
-                If StatusManager.Status = "Incomplete" Then Throw New CryptographyException("The password, keyfile or USB token is wrong.")
+                If StatusManager.Status = "Incomplete" Then Throw New CryptographyException(WrongKey)
             End If
             Try
                 Using zip As ZipFile = ZipFile.Read(Archive)
                     zip.ExtractAll(Folder, ExtractExistingFileAction.OverwriteSilently)
                 End Using
             Catch ex As ZipException
-                Throw New CryptographyException("The password, keyfile or USB token is wrong.", ex)
+                Throw New CryptographyException(WrongKey, ex)
             End Try
         Finally
             Remove_tmpFiles(TempFolder)
