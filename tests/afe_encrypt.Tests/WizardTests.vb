@@ -17,7 +17,8 @@ Public Class WizardTests
 
     Public Sub New()
         Forms.frmWizard = Nothing : Forms.frmAdvancedSettings = Nothing : Forms.frmDeletionOptions = Nothing : Forms.frmStart = Nothing
-        RemoveSettings()
+        Dim Settings As New clsAppSettings(clsAppSettings.Config.PrivateFile)
+        File.Delete(clsAppSettings.filePath)
         Wizard = Forms.frmWizard
         Wizard.Apply_UserOptions()
     End Sub
