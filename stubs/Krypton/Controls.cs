@@ -15,6 +15,17 @@ namespace ComponentFactory.Krypton.Toolkit
         public HeaderStyle HeaderStyle { get; set; }
         public string TextExtra { get; set; }
         public PaletteState StateCommon { get; } = new PaletteState(null);
+
+        // A dialog that hides itself ends, as on Windows; Mono then returns from ShowDialog but leaves
+        // the forms it disabled for the dialog disabled, so those enabled before are enabled again.
+        public new DialogResult ShowDialog()
+        {
+            var enabled = new System.Collections.Generic.List<Form>();
+            foreach (Form f in Application.OpenForms) if (f != this && f.Enabled) enabled.Add(f);
+            var result = base.ShowDialog();
+            foreach (var f in enabled) f.Enabled = true;
+            return result;
+        }
     }
 
     public class KryptonManager : Component
