@@ -16,6 +16,16 @@ namespace ComponentFactory.Krypton.Toolkit
         public string TextExtra { get; set; }
         public PaletteState StateCommon { get; } = new PaletteState(null);
 
+        // Mono can stack a form's child windows against the order of its Controls; this stacks them as
+        // Windows Forms orders them (the first on top), so overlapping labels show as designed.
+        protected override void OnShown(System.EventArgs e)
+        {
+            var children = new Control[Controls.Count];
+            Controls.CopyTo(children, 0);
+            for (int i = children.Length - 1; i >= 0; i--) children[i].BringToFront();
+            base.OnShown(e);
+        }
+
         // A dialog that hides itself ends, as on Windows; Mono then returns from ShowDialog but leaves
         // the forms it disabled for the dialog disabled, so those enabled before are enabled again.
         public new DialogResult ShowDialog()
