@@ -191,7 +191,7 @@ Partial Public Class frmWizard
                         End If
                     ElseIf _rbExistingKeyfile.Checked = True Then
 
-                        If _txtCreateKeyfile.Text.Length = 0 Or _txtBackupOTP.Text.Length = 0 Then
+                        If _txtExistingKeyfile.Text.Length = 0 Or _txtBackupOTP.Text.Length = 0 Then
                             _btnNext.Enabled = False
                         Else
                             _btnNext.Enabled = True
@@ -260,7 +260,7 @@ Partial Public Class frmWizard
                         End If
                     ElseIf _rbExistingKeyfile.Checked = True Then
 
-                        If _txtCreateKeyfile.Text.Length = 0 Or _txtBackupOTP.Text.Length = 0 Then
+                        If _txtExistingKeyfile.Text.Length = 0 Or _txtBackupOTP.Text.Length = 0 Then
                             _btnNext.Enabled = False
                         Else
                             _btnNext.Enabled = True
