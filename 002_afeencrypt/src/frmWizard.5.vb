@@ -275,19 +275,33 @@ Partial Public Class frmWizard
     ''' <summary>
     ''' Reads the wizard's choices on the form's thread and returns the work that makes the output:
     ''' the listed items zipped into strOutputEncrypt with the password for .zip and .exe outputs,
-    ''' else into ArchiveToCreate, which the chosen cipher then encrypts into strOutputEncrypt.
+    ''' else into ArchiveToCreate, which the chosen cipher then encrypts into strOutputEncrypt. An
+    ''' email output's archive carries the body file's text as its comment; when signing, the
+    ''' output is then signed.
     ''' </summary>
     Friend Function PrepareOutput() As Action
         Dim Items As List(Of String) = ListedItems()
+        Dim Comment As String = If(EmailArchive And _cmdEBEnabled.Checked, File.ReadAllText(_txtEmailBody.Text), Nothing)
+        Dim Signed As Boolean = _chkSign.Checked
+        Dim Signature As String = _txtSigFile.Text, Certificate As String = _txtCertificate.Text
+        Dim Work As Action
         If ZipArchive Then
             Dim Password As String = _txtPassword.Text
-            Return Sub() SaveArchive(Items, strOutputEncrypt, Password)
+            Work = Sub() SaveArchive(Items, strOutputEncrypt, Password, Comment)
+        Else
+            Dim Encrypt As Action = CreateCipher(ComposeKey(_txtPassword.Text, If(_cmdKeyfile.Checked, Keyfile, Nothing), If(_cmdUSB.Checked, USBToken, Nothing)))
+            Work = Sub()
+                       SaveArchive(Items, ArchiveToCreate, Nothing, Comment)
+                       CurrentProcess = False
+                       Encrypt()
+                   End Sub
         End If
-        Dim Encrypt As Action = CreateCipher(ComposeKey(_txtPassword.Text, If(_cmdKeyfile.Checked, Keyfile, Nothing), If(_cmdUSB.Checked, USBToken, Nothing)))
         Return Sub()
-                   SaveArchive(Items, ArchiveToCreate, Nothing)
-                   CurrentProcess = False
-                   Encrypt()
+                   Work()
+                   If Signed Then
+                       ShowStatus("Status: Signing", "Writing: " & Signature)
+                       Sign(strOutputEncrypt, Signature, Certificate)
+                   End If
                End Sub
     End Function
 
@@ -296,13 +310,14 @@ Partial Public Class frmWizard
     ''' compression level and method. A password makes a .zip (split as chosen) or an .exe
     ''' self-extractor that any zip tool opens.
     ''' </summary>
-    Private Sub SaveArchive(ByVal Items As List(Of String), ByVal Target As String, ByVal Password As String)
+    Private Sub SaveArchive(ByVal Items As List(Of String), ByVal Target As String, ByVal Password As String, ByVal Comment As String)
         CurrentProcess = True
         Directory.CreateDirectory(Path.GetDirectoryName(Target))
         Using Archive As New ZipFile()
             Archive.CompressionLevel = CType(CompressionLevel, Ionic.Zlib.CompressionLevel)
             Archive.CompressionMethod = {CompressionMethod.None, CompressionMethod.Deflate, CompressionMethod.BZip2}(DCMethod)
             Archive.UseZip64WhenSaving = Zip64Option.AsNecessary
+            If Comment IsNot Nothing Then Archive.Comment = Comment
             If Password IsNot Nothing Then
                 Archive.Password = Password
                 Archive.Encryption = {EncryptionAlgorithm.PkzipWeak, EncryptionAlgorithm.WinZipAes128, EncryptionAlgorithm.WinZipAes256}(Zip_Algorithm)
@@ -369,6 +384,7 @@ Partial Public Class frmWizard
                    End Sub
         End If
         Dim StreamAlgorithm As Short = CShort(frmAdvancedSettings._cbxOTPCSP.SelectedIndex)
+        If StreamAlgorithm = 7 Then Return CreateVernam()
         Dim StreamKeySize As UShort = CUShort(GetSelectedAlgorithmKeysize(StreamAlgorithm))
         Dim StreamHash As HashAlgorithm = CType(frmAdvancedSettings._cbxHashAlgorithmOTP.SelectedIndex, HashAlgorithm)
         Dim Stream As New SC_Management(Key)
@@ -377,6 +393,30 @@ Partial Public Class frmWizard
                    Stream.GenerateKey(StreamHash, Iterations, SaltLength, StreamKeySize)
                    Stream.Initialize()
                    RunLibrary(Sub() Stream.RunOperation(New FileInfo(ArchiveToCreate), New FileInfo(strOutputEncrypt)))
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' The Vernam cipher (stream list index 7): returns the work that writes a keyfile of random
+    ''' bytes as long as ArchiveToCreate (Create Keyfile) or takes the existing one, copies it to the
+    ''' failsafe path when one is in use, and XORs the archive with it into strOutputEncrypt.
+    ''' </summary>
+    Private Function CreateVernam() As Action
+        Dim Create As Boolean = _rbCreateKeyfile.Checked
+        Dim Pad As String = If(Create, _txtCreateKeyfile.Text, _txtExistingKeyfile.Text)
+        Dim Failsafe As String = If(Create, "", _txtBackupOTP.Text)
+        Return Sub()
+                   ShowStatus("Status: Encrypting", "Writing: " & strOutputEncrypt)
+                   If Create Then
+                       Dim Data(CInt(New FileInfo(ArchiveToCreate).Length) - 1) As Byte
+                       Using Generator As New Security.Cryptography.RNGCryptoServiceProvider()
+                           Generator.GetBytes(Data)
+                       End Using
+                       File.WriteAllBytes(Pad, Data)
+                   End If
+                   If Failsafe <> "" Then File.Copy(Pad, Failsafe, True)
+                   VernamXor(ArchiveToCreate, Pad, strOutputEncrypt)
+                   ShowStatus(Nothing, Nothing, 1)
                End Sub
     End Function
 
