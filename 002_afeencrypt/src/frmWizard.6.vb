@@ -53,7 +53,7 @@ Partial Public Class frmWizard
             For Each d As DriveInfo In My.Computer.FileSystem.Drives
                 If d.DriveType = DriveType.Removable Or d.DriveType = DriveType.Fixed Then Drives.Add(d.Name.TrimEnd("\"c))
             Next
-            Dim Drive As String = InputBox("Which drive holds the USB device you would like to use as your token?" & vbCrLf & vbCrLf & String.Join("   ", Drives), "Encryption Wizard", If(Drives.Count > 0, Drives(Drives.Count - 1), ""))
+            Dim Drive As String = InputBox("Which drive holds your USB token device? " & String.Join(", ", Drives), "Encryption Wizard", If(Drives.Count > 0, Drives(Drives.Count - 1), ""))
             If Drive <> "" Then
                 Try
                     Dim Serial As String = New clsUSBSerial().GetSerialNumber(Drive)
