@@ -108,8 +108,10 @@ Partial Class frmDecrypter
         Me._txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
         Me._txtPassword.Size = New System.Drawing.Size(436, 24)
         Me._txtPassword.TabIndex = 1
+        Me._bsaKeyfile.Checked = ComponentFactory.Krypton.Toolkit.ButtonCheckState.Unchecked
         Me._bsaKeyfile.KryptonCommand = Me._cmdKeyfile
         Me._cmdKeyfile.Text = "Keyfile"
+        Me._bsaUSBDevice.Checked = ComponentFactory.Krypton.Toolkit.ButtonCheckState.Unchecked
         Me._bsaUSBDevice.KryptonCommand = Me._cmdUSB
         Me._cmdUSB.Text = "USB Device"
         '

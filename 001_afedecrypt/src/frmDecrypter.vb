@@ -35,16 +35,16 @@ Public Class frmDecrypter
     End Sub
 
     Private Sub _cmdKeyfile_Execute(sender As Object, e As EventArgs) Handles _cmdKeyfile.Execute
-        Keyfile = If(_cmdKeyfile.Checked, "", Browse("All Files (*.*)|*.*"))
+        ' The option's button has already turned it on or off.
+        Keyfile = If(_cmdKeyfile.Checked, Browse("All Files (*.*)|*.*"), "")
         _cmdKeyfile.Checked = (Keyfile <> "")
     End Sub
 
     Private Sub _cmdUSB_Execute(sender As Object, e As EventArgs) Handles _cmdUSB.Execute
-        Dim Take As Boolean = Not _cmdUSB.Checked
         USBToken = Nothing
-        _cmdUSB.Checked = Take
-        ' frmUSBToken clears the option again when it closes without a token.
-        If Take Then frmUSBToken.ShowDialog(Me)
+        ' The option's button has already turned it on or off; frmUSBToken turns it off again when
+        ' it closes without a token.
+        If _cmdUSB.Checked Then frmUSBToken.ShowDialog(Me)
     End Sub
 
     Private Sub _lnkVirtualKeyboard_LinkClicked(sender As Object, e As EventArgs) Handles _lnkVirtualKeyboard.LinkClicked
