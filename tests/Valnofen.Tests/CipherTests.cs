@@ -85,6 +85,13 @@ namespace Valnofen.Tests
             Assert.Equal(_plain, Decrypt(output, new byte[] { 1, 2, 3 }));
         }
 
+        [Theory]
+        [InlineData(StreamCipherEngine.VmpcKsa3, "VMPC-KSA3"), InlineData(StreamCipherEngine.Vmpc, "VMPC")]
+        public void StreamCipherBuildsTheChosenEngine(StreamCipherEngine engine, string name)
+        {
+            Assert.Equal(name, new global::StreamCipher.StreamCipher((int)engine).CreateCipher().AlgorithmName);
+        }
+
         [Fact]
         public void WrongPasswordDoesNotGiveThePlaintextBack()
         {

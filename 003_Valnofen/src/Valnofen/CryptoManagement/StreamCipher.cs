@@ -63,10 +63,10 @@ namespace StreamCipher
                     c = new HC256Engine();
                     break;
                 case 3:
-                    c = new VmpcEngine();
+                    c = new VmpcKsa3Engine();
                     break;
                 case 4:
-                    c = new VmpcKsa3Engine();
+                    c = new VmpcEngine();
                     break;
                 case 5:
                     c = new IsaacEngine();
