@@ -74,6 +74,8 @@ Module modLoadAlgorithms
 
     Public Sub LoadAlgorithmscbx()
 
+        ' Each list keeps its selected cipher across the refresh.
+        Dim BlockIndex As Integer = frmAdvancedSettings._cbxCSP_v4.SelectedIndex, StreamIndex As Integer = frmAdvancedSettings._cbxOTPCSP.SelectedIndex
         'Load Block Ciphers
         frmAdvancedSettings._cbxCSP_v4.Items.Clear()
         frmAdvancedSettings._cbxCSP_v4.Items.Add("AES (" & AES.ToString & " bits)")
@@ -107,6 +109,8 @@ Module modLoadAlgorithms
         frmAdvancedSettings._cbxOTPCSP.Items.Add("ISAAC (" & ISAAC.ToString & " bits)")
         frmAdvancedSettings._cbxOTPCSP.Items.Add("Salsa20 (" & Salsa20.ToString & " bits)")
         frmAdvancedSettings._cbxOTPCSP.Items.Add("Vernam Cipher (RND OTP)")
+        frmAdvancedSettings._cbxCSP_v4.SelectedIndex = BlockIndex
+        frmAdvancedSettings._cbxOTPCSP.SelectedIndex = StreamIndex
 
     End Sub
 

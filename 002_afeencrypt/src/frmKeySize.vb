@@ -279,7 +279,7 @@ Public Class frmKeySize
             Dim tmpSetting As New clsAppSettings(clsAppSettings.Config.PrivateFile)
             ' In zip mode the comparison leaves out the cipher index and key sizes. Changing only
             ' the key size does not enable Save there.
-            If frmAdvancedSettings.Zip = True Then
+            If frmWizard.ZipArchive = True Then
                 ' And, not AndAlso, is used, so every saved setting is parsed even after one
                 ' comparison has already failed. A single missing or malformed entry therefore
                 ' throws and ends the program, whatever the other values are.

@@ -215,10 +215,9 @@ Partial Public Class frmWizard
 
             If _chkSign.Checked = True Then
 
-                ' In the signed path, only the zip flag and selection index decide between the
-                ' password page and the keyfile page. The block cipher option is not consulted
-                ' here.
-                If ZipArchive = True Or frmAdvancedSettings._cbxOTPCSP.SelectedIndex <> 7 Then
+                ' As in the unsigned path, the password page is used unless this is not a zip
+                ' archive, the OTP selection index is 7 and the block cipher is unchecked.
+                If ZipArchive = True Or frmAdvancedSettings._cbxOTPCSP.SelectedIndex <> 7 Or _kcmrbBlockCipher.Checked = True Then
 
                     If _txtPassword.Text.Length > 0 And _txtPassword.Text = _txtConfirmPassword.Text Then
                         _btnNext.Enabled = True

@@ -88,6 +88,31 @@ Partial Public Class WizardTests
     End Sub
 
     <Fact>
+    Public Sub ASignedBlockCipherOutputAsksForThePasswordWhenVernamIsTheStreamChoice()
+        ListItems()
+        Wizard._txtConfirmPassword.Text = "pw"
+        Forms.frmAdvancedSettings._cbxOTPCSP.SelectedIndex = 7
+        Wizard._chkSign.Checked = True
+        Raise(Wizard, "_btnNext_Click")
+        Raise(Wizard, "_btnNext_Click")
+        ' The password page takes the matching password; the keyfile page would keep Next off for
+        ' want of a keyfile.
+        Assert.True(Wizard._btnNext.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub TheKeySizeDialogKeepsBothCipherListsSelected()
+        Forms.frmAdvancedSettings.Show()
+        frmKeySize.CSP = 0
+        Forms.frmKeySize.Show()
+        Forms.frmKeySize._numKeySize.Value = 256
+        Raise(Forms.frmKeySize, "_btnOK_Click")
+        Assert.Equal("AES (256 bits)", Forms.frmAdvancedSettings._cbxCSP_v4.Text)
+        Assert.Equal("Salsa20 (256 bits)", Forms.frmAdvancedSettings._cbxOTPCSP.Text)
+        Forms.frmAdvancedSettings.Hide()
+    End Sub
+
+    <Fact>
     Public Sub AnEmailOutputCarriesTheBodyAsItsComment()
         ListItems()
         Wizard.ZipArchive = True
