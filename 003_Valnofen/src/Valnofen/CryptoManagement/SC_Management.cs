@@ -108,12 +108,12 @@ namespace Valnofen.CryptoManagement
                         return true;
                     else
                         return false;
-                case 3: //VMPC
+                case 3: //VMPC-KSA3
                     if (_keylength <= 6144 && _keylength >= 8 && _keylength % 8 == 0)
                         return true;
                     else
                         return false;
-                case 4: //VMPC-KSA3
+                case 4: //VMPC
                     if (_keylength <= 6144 && _keylength >= 8 && _keylength % 8 == 0)
                         return true;
                     else
@@ -124,7 +124,7 @@ namespace Valnofen.CryptoManagement
                     else
                         return false;
                 default: //Salsa20
-                    if (_keylength <= 8192 && _keylength >= 128 && _keylength % 8 == 0)
+                    if (_keylength == 128 || _keylength == 256)
                         return true;
                     else
                         return false;
