@@ -6,8 +6,9 @@ Public Class frmUSBToken
     Private Sub DoWMI()
 
         ' ans is shared, so it is cleared first to keep an earlier device's serial from surviving
-        ' a failed lookup.
+        ' a failed lookup, and OK waits for this lookup to succeed.
         clsUSBSerial.ans = "" '' clear the serial from memory
+        Me._btnOK.Enabled = False
 
         Dim usbSerial As New clsUSBSerial
 

@@ -13,8 +13,13 @@ Module modSearchDir
             Exit Sub
         End If
 
-        Dim writer As New StreamWriter(Filneame)
-        writer.Write("")
+        ' The contents are overwritten with zeros in place, down to the disk, before the file goes.
+        Dim writer As New FileStream(Filneame, FileMode.Open, FileAccess.Write)
+        Dim Zeros(65535) As Byte
+        Do While writer.Position < writer.Length
+            writer.Write(Zeros, 0, CInt(Math.Min(Zeros.Length, writer.Length - writer.Position)))
+        Loop
+        writer.Flush(True)
         writer.Close()
         File.Delete(Filneame)
     End Sub

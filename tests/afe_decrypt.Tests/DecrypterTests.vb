@@ -94,6 +94,18 @@ Public Class DecrypterTests
         Assert.Equal("typed", Decrypter._txtPassword.Text)
     End Sub
 
+    <Fact>
+    Public Sub TemporaryFilesAreOverwrittenBeforeTheyAreDeleted()
+        Dim Temp As String = Path.Combine(Dir, "tmp", "plain.zip")
+        Directory.CreateDirectory(Path.GetDirectoryName(Temp))
+        File.WriteAllText(Temp, "secret")
+        ' A second name for the same data shows what the removal left on the disk.
+        Process.Start("ln", Temp & " " & Path.Combine(Dir, "link")).WaitForExit()
+        Global.afe_decrypt.modSearchDir.Remove_tmpFiles(Path.GetDirectoryName(Temp))
+        Assert.False(File.Exists(Temp))
+        Assert.Equal(New Byte(5) {}, File.ReadAllBytes(Path.Combine(Dir, "link")))
+    End Sub
+
     ''' <summary>
     ''' A made machine: /media/stick mounted from a USB disk, /data from a SATA disk.
     ''' </summary>
