@@ -533,8 +533,13 @@ Module modSearchDir
 
         If File.Exists(Filneame) = False Then Exit Sub
 
-        Dim objStream As New System.IO.StreamWriter(Filneame)
-        objStream.Write("")
+        ' The contents are overwritten with zeros in place, down to the disk, before the file goes.
+        Dim objStream As New System.IO.FileStream(Filneame, FileMode.Open, FileAccess.Write)
+        Dim Zeros(65535) As Byte
+        Do While objStream.Position < objStream.Length
+            objStream.Write(Zeros, 0, CInt(Math.Min(Zeros.Length, objStream.Length - objStream.Position)))
+        Loop
+        objStream.Flush(True)
 
         objStream.Close()
         File.Delete(Filneame)

@@ -1625,7 +1625,7 @@ Public Class clsSecureDeletion
                         ' RandomBuffer allocates and fills ByteArray itself, so this method needs
                         ' no ReDim before its first pass. RandomBuffer also advances
                         ' percentComplete through its ByRef argument.
-                        Dim cancel As Boolean = RandomBuffer(5, Pase, percentComplete)
+                        Dim cancel As Boolean = RandomBuffer(35, Pase, percentComplete)
                         If cancel Then Exit Try
 
                         EscribeBuffer(_FilePath, ByteArray)
@@ -2095,18 +2095,18 @@ Public Class clsSecureDeletion
     ''' </param>
     ''' <remarks></remarks>
     Private Sub EscribeBuffer(ByVal _FilePath As String, ByVal Buffer() As Byte)
-        ' Only IOException is handled here, and it ends this write without telling the caller. Any
-        ' other exception, such as UnauthorizedAccessException, reaches the calling shredding
-        ' method's Catch and raises ShredError.
+        ' An IOException closes the stream and goes on to the calling shredding method's Catch,
+        ' like any other exception, such as UnauthorizedAccessException, and raises ShredError.
         Try
+            ' Resets the file's attributes to Normal, clearing flags such as ReadOnly or Hidden, so
+            ' that the file can be opened for writing.
+            SetAttr(_FilePath, FileAttribute.Normal)
+
             ' FileMode.Open does not truncate, and the write starts at offset 0 with a buffer as
             ' long as the file. The contents are therefore replaced in place and the file length
             ' stays the same. FileShare.None keeps other handles from opening the file while the
             ' pass is written.
             WriteData = New IO.FileStream(_FilePath, IO.FileMode.Open, IO.FileAccess.Write, IO.FileShare.None)
-
-            ' Resets the file's attributes to Normal, clearing flags such as ReadOnly or Hidden.
-            SetAttr(_FilePath, FileAttribute.Normal)
 
             WriteData.Seek(0, IO.SeekOrigin.Begin)
 
@@ -2120,6 +2120,8 @@ Public Class clsSecureDeletion
 
             WriteData.Close()
         Catch ioe As System.IO.IOException
+            If WriteData IsNot Nothing Then WriteData.Close()
+            Throw
         End Try
     End Sub
 
@@ -2204,11 +2206,11 @@ Public Class clsSecureDeletion
         If Rango <= 0 Then Return Minimo
         Dim Aleatorio(3) As Byte
         Generador.GetBytes(Aleatorio)
-        ' The four bytes are read as a UInt32 and reduced Mod Rango, and the result is added to
-        ' Minimo. The remainder is always below Rango, so the sum stays inside Byte range. For
-        ' example, a UInt32 of 1000 with Minimo 65 and Maximo 90 gives Rango 25, 1000 Mod 25 = 0,
-        ' and a result of 65.
-        Resultado = CType(CInt(Minimo) + CInt(BitConverter.ToUInt32(Aleatorio, 0) Mod CUInt(Rango)), Byte)
+        ' The four bytes are read as a UInt32 and reduced Mod (Rango + 1), and the result is added
+        ' to Minimo. The remainder is at most Rango, so the sum runs from Minimo to Maximo. For
+        ' example, a UInt32 of 1000 with Minimo 65 and Maximo 90 gives Rango 25, 1000 Mod 26 = 12,
+        ' and a result of 77.
+        Resultado = CType(CInt(Minimo) + CInt(BitConverter.ToUInt32(Aleatorio, 0) Mod CUInt(Rango + 1)), Byte)
         Return Resultado
     End Function
 

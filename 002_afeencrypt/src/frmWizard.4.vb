@@ -20,18 +20,23 @@ Partial Public Class frmWizard
         Try
             For Each SubDir In ThisDir.GetFileSystemInfos
                 If clsSecureDeletion.StopShred Then Exit For
-                If SubDir.Attributes = FileAttributes.Directory Then
-                    RecursiveSearch(SubDir.FullName)
-                Else
-                    Dim FName As String
-                    FName = SubDir.FullName
-                    _lblCurrentProcess.Text = "Overwriting: " & FName
-                    Refresh()
-                    PerformSecureDeletion(FName)
-                End If
+                Try
+                    If (SubDir.Attributes And FileAttributes.Directory) = FileAttributes.Directory Then
+                        RecursiveSearch(SubDir.FullName)
+                    Else
+                        Dim FName As String
+                        FName = SubDir.FullName
+                        _lblCurrentProcess.Text = "Overwriting: " & FName
+                        Refresh()
+                        PerformSecureDeletion(FName)
+                    End If
+                Catch
+                    NumberOfErrors += 1
+                End Try
             Next SubDir
         Catch
-
+            NumberOfErrors += 1
+            Return False
         End Try
         Return True
     End Function

@@ -149,13 +149,40 @@ Public Class WizardTests
 
     <Fact>
     Public Sub AWipedOriginalIsGone()
-        Dim Original As String = Path.Combine(Dir, "folder", "secret.txt")
+        ' Inside a hidden subfolder, which has more attributes than Directory alone.
+        Dim Original As String = Path.Combine(Dir, "folder", ".sub", "secret.txt")
         Directory.CreateDirectory(Path.GetDirectoryName(Original))
         File.WriteAllText(Original, "secret")
         WipeMode = 1
         Repetitions = 2
-        Wizard.GetType().GetMethod("RecursiveSearch", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Wizard, {Path.GetDirectoryName(Original)})
+        Wizard.GetType().GetMethod("RecursiveSearch", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Wizard, {Path.Combine(Dir, "folder")})
         Assert.False(File.Exists(Original))
+    End Sub
+
+    <Fact>
+    Public Sub AShredThatCannotWriteRaisesShredError()
+        Dim Target As String = Path.Combine(Dir, "held.txt")
+        File.WriteAllText(Target, "secret")
+        Dim Shredder As New clsSecureDeletion(Target), Said As String = ""
+        AddHandler Shredder.ShredComplete, Sub() Said &= "complete"
+        AddHandler Shredder.ShredError, Sub() Said &= "error"
+        Using Held As FileStream = File.Open(Target, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Shredder.Simple_Overwrite(Target)
+        End Using
+        Assert.Equal("error", Said)
+        Assert.Equal("secret", File.ReadAllText(Target))
+    End Sub
+
+    <Fact>
+    Public Sub TemporaryFilesAreOverwrittenBeforeTheyAreDeleted()
+        Dim Temp As String = Path.Combine(Dir, "tmp", "archive.zip")
+        Directory.CreateDirectory(Path.GetDirectoryName(Temp))
+        File.WriteAllText(Temp, "secret")
+        ' A second name for the same data shows what the removal left on the disk.
+        Process.Start("ln", Temp & " " & Path.Combine(Dir, "link")).WaitForExit()
+        Remove_tmpFiles(Path.GetDirectoryName(Temp))
+        Assert.False(File.Exists(Temp))
+        Assert.Equal(New Byte(5) {}, File.ReadAllBytes(Path.Combine(Dir, "link")))
     End Sub
 
     <Fact>
