@@ -500,7 +500,7 @@ Partial Class frmWizard
         Me._txtConfirmPassword.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecAny() {Me._bsaKeyfile1, Me._bsaUSBDevice1, Me._bsaClose2})
         Me._txtConfirmPassword.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._txtConfirmPassword.Location = New System.Drawing.Point(124, 148)
-        Me._txtConfirmPassword.Multiline = True
+        Me._txtConfirmPassword.Multiline = False
         Me._txtConfirmPassword.Name = "_txtConfirmPassword"
         Me._txtConfirmPassword.PaletteMode = ComponentFactory.Krypton.Toolkit.PaletteMode.Office2010Blue
         Me._txtConfirmPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)

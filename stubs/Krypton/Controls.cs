@@ -134,8 +134,6 @@ namespace ComponentFactory.Krypton.Toolkit
         public ButtonSpecCollection ButtonSpecs { get; }
         public PaletteMode PaletteMode { get; set; }
         public PaletteState StateCommon { get; } = new PaletteState(null);
-        /// <summary>A box given a password character keeps to one line, the only kind Windows Forms masks.</summary>
-        public new char PasswordChar { get => base.PasswordChar; set { base.PasswordChar = value; if (value != '\0') Multiline = false; } }
         protected override void SetVisibleCore(bool value) { base.SetVisibleCore(value); if (strip != null) { strip.OwnerVisible = value; strip.Place(); } }
     }
 

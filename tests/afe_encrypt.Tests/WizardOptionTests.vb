@@ -98,6 +98,8 @@ Partial Public Class WizardTests
         ' The password page takes the matching password; the keyfile page would keep Next off for
         ' want of a keyfile.
         Assert.True(Wizard._btnNext.Enabled)
+        ' A box of several lines would show the confirmation unmasked.
+        Assert.False(Wizard._txtConfirmPassword.Multiline)
     End Sub
 
     <Fact>
