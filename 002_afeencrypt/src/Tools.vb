@@ -412,8 +412,8 @@ Module modResestUserSettings
 
             End If
 
-        Catch
-
+        Catch ex As Exception
+            ComponentFactory.Krypton.Toolkit.KryptonMessageBox.Show(ex.Message, "Encryption Wizard", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -427,14 +427,14 @@ Module modPRNGMT19937
 
         Dim Rnd As New Random
 
-        'Autofill Filed Incase Number Is Not Passed
-        If Number = 0 Then
-            Number = Rnd.Next(1, 1000000000)
-        End If
-
         'A Static Variable Is One That Remains In Memory Only For The Life Of Its Procedure
         Static blnInitialized As Boolean
         Static lngX As Long, lngY As Long, lngZ As Long
+
+        'Autofill Filed Incase Number Is Not Passed And No Seed Is Held Yet
+        If Number = 0 And Not blnInitialized Then
+            Number = Rnd.Next(1, 1000000000)
+        End If
 
         'Effective Seed Value Is LngX, LngY, LngZ
         If blnInitialized And (Number = 0) Then
@@ -475,14 +475,14 @@ Module modPRNGWichmannHill
 
         Dim Rnd As New Random
 
-        'Autofill Filed Incase Number Is Not Passed
-        If Number = 0 Then
-            Number = Rnd.Next(1, 1000000000)
-        End If
-
         'A Static Variable Is One That Remains In Memory Only For The Life Of Its Procedure
         Static blnInitialized As Boolean
         Static lngX As Long, lngY As Long, lngZ As Long
+
+        'Autofill Filed Incase Number Is Not Passed And No Seed Is Held Yet
+        If Number = 0 And Not blnInitialized Then
+            Number = Rnd.Next(1, 1000000000)
+        End If
 
         'Effective Seed Value Is LngX, LngY, LngZ
         If blnInitialized And (Number = 0) Then

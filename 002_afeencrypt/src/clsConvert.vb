@@ -42,10 +42,10 @@ Module clsConvert
 
         While Not IBase36 < 1
 
-            tmpDec = CDec(IBase36 Mod 36)
+            tmpDec = CDec(Math.Floor(IBase36) Mod 36)
             tmpStr = Base36(Convert.ToInt32(tmpDec)) & tmpStr
-            ' I had to use Long.Parse to convert IBase36 to a Int64
-            IBase36 = Math.DivRem(Long.Parse(CStr(IBase36)),
+            ' The whole part of IBase36, as an Int64, is divided by 36
+            IBase36 = Math.DivRem(CLng(Math.Floor(IBase36)),
                                   36L, remainder)
         End While
         Return tmpStr

@@ -139,10 +139,8 @@ Public Class frmCreateCertificate
             End If
 
         Catch exc As Exception
-            ' After this message the End statement that follows terminates the whole application,
-            ' not just this dialog.
+            ' The message reports the error, and the dialog stays open.
             KryptonMessageBox.Show(exc.Message, "Encryption Wizard", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End
         End Try
     End Sub
 #End Region

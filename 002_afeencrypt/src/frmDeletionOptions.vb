@@ -6,7 +6,7 @@ Public Class frmDeletionOptions
 
     Private Sub frmDeletionOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles MyBase.Load
-        ' These are taken once, because Load does not run again while the form is only hidden.
+        ' Load does not run again while the form is only hidden, so Save and OK take these again.
         ' Cancel restores them.
         Wipe = CShort(_cbxWipeMode.SelectedIndex)
         Reps = Convert.ToInt16(_numRepetitions.Value)
@@ -50,6 +50,8 @@ Public Class frmDeletionOptions
             Dim fileConfig As New clsAppSettings(clsAppSettings.Config.PrivateFile)
             fileConfig.SaveSetting("WipeMode", CStr(_cbxWipeMode.SelectedIndex))
             fileConfig.SaveSetting("Repetitions", CStr(_numRepetitions.Value))
+            Wipe = CShort(_cbxWipeMode.SelectedIndex)
+            Reps = Convert.ToInt16(_numRepetitions.Value)
             ' Save stays disabled until the wipe mode or repetitions differ from the stored values
             ' again.
             _cmdSave.Enabled = False
@@ -61,13 +63,17 @@ Public Class frmDeletionOptions
     End Sub
 
     Private Sub frmDeletionOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Closing is cancelled and sent through Cancel, so the form is only hidden and can be
-        ' shown again with its values rolled back.
+        ' A close by the user is cancelled and sent through Cancel, so the form is only hidden and
+        ' can be shown again with its values rolled back. Any other close, such as the
+        ' application's exit or a shutdown, goes ahead.
+        If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         _btnCancel.PerformClick()
     End Sub
 
     Private Sub _btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _btnOK.Click
+        Wipe = CShort(_cbxWipeMode.SelectedIndex)
+        Reps = Convert.ToInt16(_numRepetitions.Value)
         Me.Hide()
     End Sub
 

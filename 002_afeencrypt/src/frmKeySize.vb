@@ -83,9 +83,12 @@ Public Class frmKeySize
                     code = 1
                     keyspace = 32
                     initialkeysize = CAST6
-                ' CSP values with no branch here leave lengthmin, lengthmax and initialkeysize at
-                ' 0. The control is then fixed at 0, and OK stores 0 for that cipher.
+                ' A cipher with one key size has the control fixed at that size, so OK stores it
+                ' again.
                 Case 7 'DES
+                    lengthmin = 64
+                    lengthmax = 64
+                    initialkeysize = 64
                 Case 8 'DESede
                     lengthmin = 128
                     lengthmax = 192
@@ -94,7 +97,13 @@ Public Class frmKeySize
                     keyspace = 2
                     initialkeysize = DESede
                 Case 9 'GOST
+                    lengthmin = 256
+                    lengthmax = 256
+                    initialkeysize = 256
                 Case 10 'Noekeon
+                    lengthmin = 128
+                    lengthmax = 128
+                    initialkeysize = 128
                 Case 11 'RC2
                     lengthmin = 8
                     lengthmax = 1024
@@ -117,6 +126,9 @@ Public Class frmKeySize
                     keyspace = 256
                     initialkeysize = RC6
                 Case 14 'SEED
+                    lengthmin = 128
+                    lengthmax = 128
+                    initialkeysize = 128
                 Case 15 'Serpent
                     lengthmin = 128
                     lengthmax = 256
@@ -132,7 +144,13 @@ Public Class frmKeySize
                     keyspace = 16
                     initialkeysize = Skipjack
                 Case 17 'TEA
+                    lengthmin = 128
+                    lengthmax = 128
+                    initialkeysize = 128
                 Case 18 'XTEA
+                    lengthmin = 128
+                    lengthmax = 128
+                    initialkeysize = 128
                 Case 19 'Twofish
                     lengthmin = 128
                     lengthmax = 256
@@ -151,7 +169,13 @@ Public Class frmKeySize
                     keyspace = 3
                     initialkeysize = ARC4
                 Case 1 'HC128
+                    lengthmin = 128
+                    lengthmax = 128
+                    initialkeysize = 128
                 Case 2 'HC256
+                    lengthmin = 256
+                    lengthmax = 256
+                    initialkeysize = 256
                 Case 3 'VMPCKSA3
                     lengthmin = 8
                     lengthmax = 6144

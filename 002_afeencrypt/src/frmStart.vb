@@ -13,6 +13,8 @@ Public Class frmStart
 
     Private Countdown As Integer = 5
     Private MaxUses As Integer = 30
+    ' Held for the life of the program, so a second start finds the mutex taken.
+    Private Shared oMutex As Mutex
 
 
     <DllImport("kernel32.dll", EntryPoint:="GetLongPathName", CharSet:=CharSet.Auto)> _
@@ -26,12 +28,14 @@ Public Class frmStart
             Do Until i = My.Application.CommandLineArgs.Count
                 Dim sPath As New StringBuilder(255)
 
-                GetLongPathName(My.Application.CommandLineArgs(CInt(i)).ToString, sPath, sPath.Capacity)
+                Dim Length As Integer = GetLongPathName(My.Application.CommandLineArgs(CInt(i)).ToString, sPath, sPath.Capacity)
+                ' A path that can't be found or is longer than the buffer is taken as given.
+                If Length = 0 Or Length >= sPath.Capacity Then sPath = New StringBuilder(My.Application.CommandLineArgs(CInt(i)).ToString)
                 modGlobalVariables.lstStart.Add(sPath.ToString)
                 i = i + 1
             Loop
         Else
-            Dim oMutex As New Mutex(False, Application.ProductName)
+            oMutex = New Mutex(False, Application.ProductName)
             Dim bWasRunning As Boolean = Not (oMutex.WaitOne(0, False))
 
             If bWasRunning Then
@@ -74,8 +78,12 @@ Public Class frmStart
             Dim value As String
 
             For Each value In My.Computer.FileSystem.GetFiles(strHandlerDir)
-                modGlobalVariables.lstStart.Add(File.ReadAllText(value))
-                File.Delete(value)
+                ' A file that can't be read or deleted doesn't stop the others from loading.
+                Try
+                    modGlobalVariables.lstStart.Add(File.ReadAllText(value))
+                    File.Delete(value)
+                Catch
+                End Try
             Next
         Catch
 

@@ -146,8 +146,9 @@ Partial Public Class frmWizard
                     ElseIf My.Computer.FileSystem.DirectoryExists(Drop) Then
                         If CheckDuplicates(Drop) = False Then
                             ' The folder's parent path is stored as LongText, so CheckDuplicates
-                            ' can rebuild the folder's full path the same way as for files.
-                            _lbFiles.Items.Add(CreateFolder(New DirectoryInfo(Drop).Name, New FileInfo(Drop).DirectoryName))
+                            ' can rebuild the folder's full path the same way as for files. A
+                            ' drive root has no parent and gets an empty one.
+                            _lbFiles.Items.Add(CreateFolder(New DirectoryInfo(Drop).Name, If(New FileInfo(Drop).DirectoryName, "")))
                         Else
                             duplicates = True
                         End If

@@ -103,7 +103,7 @@ Partial Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub TheKeySizeDialogKeepsBothCipherListsSelected()
+    Public Sub TheKeySizeDialogKeepsBothCipherListsSelectedAndAFixedSize()
         Forms.frmAdvancedSettings.Show()
         frmKeySize.CSP = 0
         Forms.frmKeySize.Show()
@@ -111,6 +111,10 @@ Partial Public Class WizardTests
         Raise(Forms.frmKeySize, "_btnOK_Click")
         Assert.Equal("AES (256 bits)", Forms.frmAdvancedSettings._cbxCSP_v4.Text)
         Assert.Equal("Salsa20 (256 bits)", Forms.frmAdvancedSettings._cbxOTPCSP.Text)
+        frmKeySize.CSP = 14
+        Forms.frmKeySize.Show()
+        Raise(Forms.frmKeySize, "_btnOK_Click")
+        Assert.Equal("SEED (128 bits)", Forms.frmAdvancedSettings._cbxCSP_v4.Text)
         Forms.frmAdvancedSettings.Hide()
     End Sub
 

@@ -186,6 +186,44 @@ Public Class WizardTests
     End Sub
 
     <Fact>
+    Public Sub TheDeletionOptionsCancelGoesBackToTheLastAcceptedValues()
+        Dim Options As frmDeletionOptions = Forms.frmDeletionOptions
+        Options.Show()
+        Options._cbxWipeMode.SelectedIndex = 2
+        Raise(Options, "_btnOK_Click")
+        Options.Show()
+        Options._cbxWipeMode.SelectedIndex = 5
+        Raise(Options, "_btnCancel_Click")
+        Assert.Equal(2, Options._cbxWipeMode.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub ADroppedDriveRootLeavesTheListUsable()
+        Raise(Wizard, "_lvFilesToEncrypt_DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {"/"}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+        Assert.False(CBool(Wizard.GetType().GetMethod("CheckDuplicates", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Wizard, {Path.Combine(Dir, "doc.txt")})))
+    End Sub
+
+    <Fact>
+    Public Sub TheGeneratorsGoOnFromTheirSeed()
+        modPRNGWichmannHill.RndM(5)
+        Dim Next1 As Double = modPRNGWichmannHill.RndM()
+        modPRNGWichmannHill.RndM(5)
+        Assert.Equal(Next1, modPRNGWichmannHill.RndM())
+        Assert.NotEqual(Next1, modPRNGWichmannHill.RndM())
+        modPRNGMT19937.RndM(5)
+        Dim Next2 As String = modPRNGMT19937.RndM()
+        modPRNGMT19937.RndM(5)
+        Assert.Equal(Next2, modPRNGMT19937.RndM())
+        Assert.NotEqual(Next2, modPRNGMT19937.RndM())
+    End Sub
+
+    <Fact>
+    Public Sub ToBase36TakesTheWholePartOfAValue()
+        Assert.Equal("C", ToBase36(12.5))
+        Assert.Equal(1000000000000000L, FromBase36(ToBase36(1.0E+15)))
+    End Sub
+
+    <Fact>
     Public Sub VerifyCodeRefusesAMalformedKey()
         Assert.False(New clsVersion().VerifyCode("ABCDE-12345-FGHIJ"))
     End Sub
