@@ -10,7 +10,7 @@ using System.Threading;
 namespace BCSK_Cryptography
 {
     /// <summary>
-    ///     Contains Block Cipher Crypography methods.
+    ///     Contains Block Cipher Cryptography methods.
     /// </summary>
     public class BCSK_Cryptography
     {
@@ -62,8 +62,8 @@ namespace BCSK_Cryptography
         /// </summary>
         /// <param name="input">Path to input file</param>
         /// <param name="output">Path to output file</param>
-        /// <param name="cbdlength">length of CDB for this file</param>
-        public void PerfromCipher(FileInfo input, FileInfo output, uint cbdlength)
+        /// <param name="cdbLength">length of CDB for this file</param>
+        public void PerformCipher(FileInfo input, FileInfo output, uint cdbLength)
         {
             string exceptionmessage = null;
 
@@ -92,8 +92,8 @@ namespace BCSK_Cryptography
 
                         _binaryReader = new BinaryReader(fs);
 
-                        var totalfilesize = input.Length - cbdlength;
-                        var filesize = (input.Length - cbdlength);
+                        var totalfilesize = input.Length - cdbLength;
+                        var filesize = (input.Length - cdbLength);
                         var blocksize = _cipher.GetBlockSize() + 1;
                         do
                         {
@@ -134,7 +134,7 @@ namespace BCSK_Cryptography
                         /*
                      *  Make readable
                      */
-                        if (cbdlength == 0)
+                        if (cdbLength == 0)
                         {
                             using (var file2 = new FileStream(output.FullName, FileMode.Append))
                             {

@@ -72,8 +72,8 @@ namespace SCSK_Cryptography
         /// </summary>
         /// <param name="input">Path to input file</param>
         /// <param name="output">Path to output file</param>
-        /// <param name="cbdlength">length of CDB for this file</param>
-        public void PerfromCipher(FileInfo input, FileInfo output, uint cbdlength)
+        /// <param name="cdbLength">length of CDB for this file</param>
+        public void PerformCipher(FileInfo input, FileInfo output, uint cdbLength)
         {
             string exceptionmessage = null;
 
@@ -102,8 +102,8 @@ namespace SCSK_Cryptography
 
                         _binaryReader = new BinaryReader(fs);
 
-                        var totalfilesize = input.Length - cbdlength;
-                        var filesize = (input.Length - cbdlength);
+                        var totalfilesize = input.Length - cdbLength;
+                        var filesize = (input.Length - cdbLength);
                         var blocksize = 16 + 1;
                         do
                         {
@@ -145,7 +145,7 @@ namespace SCSK_Cryptography
                         /*
                      *  Make readable
                      */
-                        if (cbdlength == 0)
+                        if (cdbLength == 0)
                         {
                             using (var file2 = new FileStream(output.FullName, FileMode.Append))
                             {

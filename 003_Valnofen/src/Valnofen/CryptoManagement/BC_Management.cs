@@ -23,10 +23,10 @@ namespace Valnofen.CryptoManagement
         ushort _keylength;
         byte[] _cdb;
         BCSK_Cryptography.BCSK_Cryptography bcEngine;
-        FileInfo _ouput;
+        FileInfo _output;
 
         /// <summary>
-        ///     Block cipher constrcutor.
+        ///     Block cipher constructor.
         /// </summary>
         /// <param name="Key">Either a byte[] or a string containing the encryption key value.</param>             
         public BC_Management(Object Key)
@@ -62,13 +62,13 @@ namespace Valnofen.CryptoManagement
             _cdb = cm.Compile(ref IV, ref Key);           
         }
 
-        void AdjustKey(ushort KeyLength, ushort IVLengnth)
+        void AdjustKey(ushort KeyLength, ushort IVLength)
         {
             byte[] operationKey = new byte[KeyLength];          
             for (int i = 0; i < KeyLength; i++) operationKey[i] = Key[i];
             Key = operationKey;
-            byte[] operationIV = new byte[IVLengnth];
-            for (int i = 0; i < IVLengnth; i++) operationIV[i] = IV[i];
+            byte[] operationIV = new byte[IVLength];
+            for (int i = 0; i < IVLength; i++) operationIV[i] = IV[i];
             IV = operationIV;           
         }
 
@@ -196,8 +196,8 @@ namespace Valnofen.CryptoManagement
         /// <param name="Output">The file result path.</param>
         public void RunOperation(FileInfo Input, FileInfo Output)
         {
-            _ouput = Output;
-            bcEngine.PerfromCipher(Input, Output, 0);
+            _output = Output;
+            bcEngine.PerformCipher(Input, Output, 0);
         }
 
         /// <summary>
@@ -205,7 +205,7 @@ namespace Valnofen.CryptoManagement
         /// </summary>
         public void MakeReadable()
         {
-            using (var file2 = new FileStream(_ouput.FullName, FileMode.Append))
+            using (var file2 = new FileStream(_output.FullName, FileMode.Append))
             {
                 file2.Write(_cdb, 0, _cdb.Length);
             }

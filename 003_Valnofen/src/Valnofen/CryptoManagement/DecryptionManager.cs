@@ -31,13 +31,13 @@ namespace Valnofen.CryptoManagement
             _key = Key;
         }
 
-        void AdjustKey(ref byte[] Key, ref byte[] IV, ushort KeyLength, ushort IVLengnth)
+        void AdjustKey(ref byte[] Key, ref byte[] IV, ushort KeyLength, ushort IVLength)
         {
             byte[] operationKey = new byte[KeyLength];
             for (int i = 0; i < KeyLength; i++) operationKey[i] = Key[i];
             Key = operationKey;
-            byte[] operationIV = new byte[IVLengnth];
-            for (int i = 0; i < IVLengnth; i++) operationIV[i] = IV[i];
+            byte[] operationIV = new byte[IVLength];
+            for (int i = 0; i < IVLength; i++) operationIV[i] = IV[i];
             IV = operationIV;
         }
 
@@ -115,11 +115,11 @@ namespace Valnofen.CryptoManagement
 
             if (_blockcipher)
             {
-                bcEngine.PerfromCipher(encryptedfile, Output, _cdbl);
+                bcEngine.PerformCipher(encryptedfile, Output, _cdbl);
             }
             if (!_blockcipher)
             {
-                scEngine.PerfromCipher(encryptedfile, Output, _cdbl);
+                scEngine.PerformCipher(encryptedfile, Output, _cdbl);
             }
         }
 

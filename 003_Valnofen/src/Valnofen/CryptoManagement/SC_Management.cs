@@ -63,7 +63,7 @@ namespace Valnofen.CryptoManagement
         /// <summary>
         /// Cuts the Key and IV bytes down to the specified lengths.
         /// </summary>
-        private void AdjustKey(ushort KeyLength, ushort IVLengnth)
+        private void AdjustKey(ushort KeyLength, ushort IVLength)
         {
             var l = new byte[(int)KeyLength];
             int x;
@@ -72,8 +72,8 @@ namespace Valnofen.CryptoManagement
                 l[x] = Key[x];
             }
             Key = l;
-            var l2 = new byte[IVLengnth];
-            for (int x2 = 0; x2 < IVLengnth; x2++)
+            var l2 = new byte[IVLength];
+            for (int x2 = 0; x2 < IVLength; x2++)
             {
                 l2[x2] = IV[x2];
             }
@@ -155,7 +155,7 @@ namespace Valnofen.CryptoManagement
         public void RunOperation(FileInfo Input, FileInfo Output)
         {
             _output = Output;
-            scEngine.PerfromCipher(Input, Output, 0);
+            scEngine.PerformCipher(Input, Output, 0);
         }
 
         private ushort GetIVSize(Org.BouncyCastle.Crypto.IStreamCipher sc)
