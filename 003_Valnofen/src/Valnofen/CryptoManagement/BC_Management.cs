@@ -49,16 +49,9 @@ namespace Valnofen.CryptoManagement
             if(SaltLength > 2048)
                 throw new CryptographyException("The salt length must not be larger than 2048 bytes long.");
 
-            byte _cipher = (byte)EncryptionAlgorithm;
-            byte _ciphermode = (byte)CipherMode;
-            byte _keyhashing = (byte)KeyGenerator;
-            byte _paddingscheme = (byte)Padding;
             _keylength = KeyLength;
-            uint keyIterations = Iterations;
-            uint keySaltLength = SaltLength;
-            Object password = _key;
             CDBCompiler.CDBCompiler cm =
-                new CDBCompiler.CDBCompiler(_cipher, _ciphermode, _keyhashing, _paddingscheme, _keylength, keyIterations, keySaltLength, password);
+                new CDBCompiler.CDBCompiler((byte)EncryptionAlgorithm, (byte)CipherMode, (byte)KeyGenerator, (byte)Padding, _keylength, Iterations, SaltLength, _key);
             _cdb = cm.Compile(ref IV, ref Key);           
         }
 
@@ -102,67 +95,67 @@ namespace Valnofen.CryptoManagement
 
         bool KeySizeValid()
         {
-            switch ((byte)EncryptionAlgorithm) // Supported Key Size(s) in bits.
+            switch (EncryptionAlgorithm) // Supported Key Size(s) in bits.
             {
-                case 0:
+                case BlockCipherEngine.AES:
                     if (_keylength == 128 || _keylength == 192 || _keylength == 256)
                         return true; //AES Rijndael
 
                     else return false;
 
-                case 1:
+                case BlockCipherEngine.AESLite:
                     if (_keylength == 128 || _keylength == 192 || _keylength == 256)
                         return true;
                     else return false;
-                case 2:
+                case BlockCipherEngine.Blowfish:
                     if (_keylength <= 448 && _keylength >= 8 && (_keylength % 8 == 0))
                         return true;
                     else return false;
-                case 3:
+                case BlockCipherEngine.Camellia:
                     if (_keylength == 128 || _keylength == 192 || _keylength == 256)
                         return true;
                     else return false;
-                case 4:
+                case BlockCipherEngine.CamelliaLite:
                     if (_keylength == 128 || _keylength == 192 || _keylength == 256)
                         return true;
                     else return false;
-                case 5:
+                case BlockCipherEngine.CAST5:
                     if (_keylength == 128)
                         return true;
                     else return false;
-                case 6:
+                case BlockCipherEngine.CAST6:
                     if (_keylength == 256)
                         return true;
                     else return false;
-                case 7:
+                case BlockCipherEngine.DES:
                     if (_keylength == 64)
                         return true;
                     else return false;
-                case 8:
+                case BlockCipherEngine.TripleDES:
                     if (_keylength == 128 || _keylength == 192)
                         return true;
                     else return false;
-                case 9:
+                case BlockCipherEngine.GOST28147:
                     if (_keylength == 256)
                         return true;
                     else return false;
-                case 10:
+                case BlockCipherEngine.Noekeon:
                     if (_keylength == 128)
                         return true;
                     else return false;
-                case 11:
+                case BlockCipherEngine.RC2:
                     if (_keylength <= 1024 && _keylength >= 8 && (_keylength % 8 == 0))
                         return true;
                     else return false;
-                case 12:
+                case BlockCipherEngine.RC532:
                     if (_keylength == 128)
                         return true;
                     else return false;
-                case 13:
+                case BlockCipherEngine.RC6:
                     if (_keylength <= 2048 && _keylength >= 8 && (_keylength % 8 == 0))
                         return true;
                     else return false;
-                case 14:
+                case BlockCipherEngine.SEED:
                     if (_keylength == 128)
                         return true;
                     else return false;
@@ -170,19 +163,19 @@ namespace Valnofen.CryptoManagement
                     if (_keylength == 128 || _keylength == 192 || _keylength == 256)
                         return true;
                     else return false;
-                case 16:
+                case BlockCipherEngine.Skipjack:
                     if (_keylength == 128 || _keylength == 80)
                         return true;
                     else return false;
-                case 17:
+                case BlockCipherEngine.TEA:
                     if (_keylength == 128)
                         return true;
                     else return false;
-                case 18:
+                case BlockCipherEngine.XTEA:
                     if (_keylength == 128)
                         return true;
                     else return false;
-                case 19:
+                case BlockCipherEngine.Twofish:
                     if (_keylength == 128 || _keylength == 192 || _keylength == 256)
                         return true;
                     else return false;
@@ -257,7 +250,6 @@ namespace Valnofen.CryptoManagement
             long length = de + cursor;
             byte[] temp = new byte[length];
             for (int i = 0; i < temp.Length; i++) temp[i] = cdb[i];
-            cdb = new byte[length];
             cdb = temp;
             Array.Reverse(cdb);
 

@@ -51,9 +51,8 @@ namespace Valnofen.CryptoManagement
 
             byte bc = 0, cm = 0, ps = 0;
             ushort kl = 0;
-            Object pw = _key;
             byte[] key = null, iv = null;
-            _cdbl = RetrieveCDB(ref bc, ref cm, ref ps, ref kl, ref key, ref iv, pw, _filename);
+            _cdbl = RetrieveCDB(ref bc, ref cm, ref ps, ref kl, ref key, ref iv, _key, _filename);
 
             _blockcipher = DetermineEngineType(bc);
 
@@ -169,7 +168,6 @@ namespace Valnofen.CryptoManagement
             long length = de + cursor;
             byte[] temp = new byte[length];
             for (int i = 0; i < temp.Length; i++) temp[i] = cdb[i];
-            cdb = new byte[length];
             cdb = temp;
             Array.Reverse(cdb);
 

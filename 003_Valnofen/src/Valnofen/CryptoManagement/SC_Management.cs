@@ -36,8 +36,7 @@ namespace Valnofen.CryptoManagement
             _key = Key;
             if (IV == null)
             {
-                var x = new byte[8];
-                IV = x;
+                IV = new byte[8];
             }
             _iv = IV;
         }
@@ -48,16 +47,11 @@ namespace Valnofen.CryptoManagement
             {
                 throw new CryptographyException("The salt length must not be larger than 2048 bytes long.");
             }
-            byte encalgo = (byte)EncryptionAlgorithm;
-            byte ivoption = 0;
-            byte hashalgo = (byte)KeyGenerator;
-            byte login = 0;
+            byte ciphermode = 0;
+            byte paddingscheme = 0;
             _keylength = KeyLength;
-            var itr = Iterations;
-            var slt = SaltLength;
-            var kld = _key;
-            var x = new CDBCompiler.CDBCompiler((byte)(encalgo + 20), ivoption, hashalgo, login, _keylength, itr, slt, kld);
-            _cdb = x.Compile(ref IV, ref Key);
+            var compiler = new CDBCompiler.CDBCompiler((byte)(EncryptionAlgorithm + 20), ciphermode, (byte)KeyGenerator, paddingscheme, _keylength, Iterations, SaltLength, _key);
+            _cdb = compiler.Compile(ref IV, ref Key);
         }
 
         /// <summary>
@@ -65,20 +59,20 @@ namespace Valnofen.CryptoManagement
         /// </summary>
         private void AdjustKey(ushort KeyLength, ushort IVLength)
         {
-            var l = new byte[(int)KeyLength];
+            var operationKey = new byte[KeyLength];
             int x;
             for (x = 0; x < KeyLength; x++)
             {
-                l[x] = Key[x];
+                operationKey[x] = Key[x];
             }
-            Key = l;
-            var l2 = new byte[IVLength];
+            Key = operationKey;
+            var operationIV = new byte[IVLength];
             for (int x2 = 0; x2 < IVLength; x2++)
             {
-                l2[x2] = IV[x2];
+                operationIV[x2] = IV[x2];
             }
 
-            IV = l2;
+            IV = operationIV;
         }
 
         private void XorIVs()
@@ -91,34 +85,34 @@ namespace Valnofen.CryptoManagement
 
         private bool KeySizeValid()
         {
-            switch ((byte)EncryptionAlgorithm)
+            switch (EncryptionAlgorithm)
             {
-                case 0: //RC4
+                case StreamCipherEngine.RC4:
                     if (_keylength <= 2048 && _keylength >= 40 && _keylength % 8 == 0)
                         return true;
                     else
                         return false;
-                case 1: //HC-128
+                case StreamCipherEngine.HC128:
                     if (_keylength == 128)
                         return true;
                     else
                         return false;
-                case 2: //HC-256
+                case StreamCipherEngine.HC256:
                     if (_keylength == 256)
                         return true;
                     else
                         return false;
-                case 3: //VMPC-KSA3
+                case StreamCipherEngine.VmpcKsa3:
                     if (_keylength <= 6144 && _keylength >= 8 && _keylength % 8 == 0)
                         return true;
                     else
                         return false;
-                case 4: //VMPC
+                case StreamCipherEngine.Vmpc:
                     if (_keylength <= 6144 && _keylength >= 8 && _keylength % 8 == 0)
                         return true;
                     else
                         return false;
-                case 5: //ISAAC
+                case StreamCipherEngine.Isaac:
                     if (_keylength <= 8192 && _keylength >= 32 && _keylength % 8 == 0)
                         return true;
                     else
@@ -140,9 +134,9 @@ namespace Valnofen.CryptoManagement
                 throw new CryptographyException("The specified key size requested is not valid. Please read the documentation for information on legal keysizes.");
             }
             var sc = new StreamCipher.StreamCipher((byte)EncryptionAlgorithm);
-            var x = sc.CreateCipher();
-            scEngine = new SCSK_Cryptography.SCSK_Cryptography(x, _cdb);
-            AdjustKey((ushort)(_keylength / 8), GetIVSize(x));
+            var cipher = sc.CreateCipher();
+            scEngine = new SCSK_Cryptography.SCSK_Cryptography(cipher, _cdb);
+            AdjustKey((ushort)(_keylength / 8), GetIVSize(cipher));
             XorIVs();
             scEngine.InitializeKey(true, Key, IV);
         }
@@ -210,7 +204,7 @@ namespace Valnofen.CryptoManagement
                 if (ba[j1] == 128)
                     break;
 
-                i1 = i1 + (byte)ba[j1];
+                i1 = i1 + ba[j1];
                 j1++;
             }
 
@@ -230,11 +224,10 @@ namespace Valnofen.CryptoManagement
                 ba1[k2] = ba[k2];
             }
 
-            ba = new byte[endpoint];
             ba = ba1;
             Array.Reverse(ba);
-            var x = new CDBDecompiler.CDBDecompiler(ba, pw);
-            x.Decompile(ref bc, ref cm, ref ps, ref kl, ref key, ref iv);
+            var decompiler = new CDBDecompiler.CDBDecompiler(ba, pw);
+            decompiler.Decompile(ref bc, ref cm, ref ps, ref kl, ref key, ref iv);
             return (uint)endpoint;
         }
     }
