@@ -32,7 +32,7 @@ namespace CDBCompiler
             _saltlength = SaltLength;
             _password = Password;
         }
-        private int CompressAssembly(ref byte[] b)
+        private int PadToMultipleOf32(ref byte[] b)
         {
             List<byte> file = new List<byte>(b);
 
@@ -53,7 +53,7 @@ namespace CDBCompiler
 
             return rounds;
         }
-        private byte[] AppendCDBReader(byte[] b, int r, int l)
+        private byte[] AppendCDBReader(byte[] b, int paddingLength, int dataLength)
         {
             byte[] rounds = new byte[32767];
             byte[] decompresslength = new byte[32767];
@@ -63,7 +63,7 @@ namespace CDBCompiler
             byte buffer = 255;
             do
             {
-                if ((tround + buffer > r) || buffer == 0x80)
+                if ((tround + buffer > paddingLength) || buffer == 0x80)
                 {
                     buffer--;
                     continue;
@@ -73,14 +73,14 @@ namespace CDBCompiler
                 tround += buffer;
 
                 cc++;
-            } while (tround != r);
+            } while (tround != paddingLength);
 
             int dround = 0;
             int dcc = 0;
             byte dbuffer = 255;
             do
             {
-                if ((dround + dbuffer > l) || dbuffer == 0x80)
+                if ((dround + dbuffer > dataLength) || dbuffer == 0x80)
                 {
                     dbuffer--;
                     continue;
@@ -90,7 +90,7 @@ namespace CDBCompiler
                 dround += dbuffer;
 
                 dcc++;
-            } while ((dround != l) || dcc == 0);
+            } while ((dround != dataLength) || dcc == 0);
 
             byte[] rounds1 = new byte[cc];
             byte[] declength1 = new byte[dcc];
@@ -139,7 +139,7 @@ namespace CDBCompiler
 
             byte[] KEY = genkey.GenerateKey(ref key_iv);
 
-            byte[] RIJ_KEY = new byte[256];
+            byte[] RC4_KEY = new byte[256];
             byte[] HC_KEY = new byte[32];
             byte[] HC_IV = new byte[56];
             byte[] VMPC_KEY = new byte[768];
@@ -150,9 +150,9 @@ namespace CDBCompiler
 
             int j = 0;
 
-            for (int i = 0; i != RIJ_KEY.Length; i++)
+            for (int i = 0; i != RC4_KEY.Length; i++)
             {
-                RIJ_KEY[i] = KEY[j];
+                RC4_KEY[i] = KEY[j];
                 j++;
 
             }
@@ -192,13 +192,13 @@ namespace CDBCompiler
                 j++;
             }
 
-            Org.BouncyCastle.Crypto.Engines.RC4Engine rij = new Org.BouncyCastle.Crypto.Engines.RC4Engine();
+            Org.BouncyCastle.Crypto.Engines.RC4Engine rc4 = new Org.BouncyCastle.Crypto.Engines.RC4Engine();
             Org.BouncyCastle.Crypto.Engines.HC256Engine hc = new Org.BouncyCastle.Crypto.Engines.HC256Engine();
             Org.BouncyCastle.Crypto.Engines.VmpcKsa3Engine vmpc = new Org.BouncyCastle.Crypto.Engines.VmpcKsa3Engine();
             Org.BouncyCastle.Crypto.Engines.IsaacEngine isaac = new Org.BouncyCastle.Crypto.Engines.IsaacEngine();
             Org.BouncyCastle.Crypto.Engines.Salsa20Engine sls = new Org.BouncyCastle.Crypto.Engines.Salsa20Engine();
 
-            rij.Init(true, new Org.BouncyCastle.Crypto.Parameters.KeyParameter(RIJ_KEY));
+            rc4.Init(true, new Org.BouncyCastle.Crypto.Parameters.KeyParameter(RC4_KEY));
             hc.Init(true, new Org.BouncyCastle.Crypto.Parameters.ParametersWithIV(new Org.BouncyCastle.Crypto.Parameters.KeyParameter(HC_KEY), HC_IV));
             vmpc.Init(true, new Org.BouncyCastle.Crypto.Parameters.ParametersWithIV(new Org.BouncyCastle.Crypto.Parameters.KeyParameter(VMPC_KEY), VMPC_IV));
             isaac.Init(true, new Org.BouncyCastle.Crypto.Parameters.KeyParameter(ISA_KEY));
@@ -208,7 +208,7 @@ namespace CDBCompiler
 
             foreach (byte bb in b)
             {
-                byte r = rij.ReturnByte(0x00);
+                byte r = rc4.ReturnByte(0x00);
                 byte h = hc.ReturnByte(0x00);
                 byte v = vmpc.ReturnByte(0x00);
                 byte s = isaac.ReturnByte(0x00);
@@ -223,7 +223,7 @@ namespace CDBCompiler
         public byte[] Compile(ref byte[] IV, ref byte[] KEY)
         {
             int i = 0;
-            int decompressLength = 0;
+            int paddingLength = 0;
 
             byte block = _blockcipher;
             byte cipher = _ciphermode;
@@ -361,21 +361,21 @@ namespace CDBCompiler
                 i++;
             }
 
-            decompressLength = CompressAssembly(ref newdata2);
+            paddingLength = PadToMultipleOf32(ref newdata2);
 
-            tAlgorithm(ref newdata2);
+            TransposeBits(ref newdata2);
 
             byte[] key_dat = null;
 
             ProcessEncryption(ref newdata2, ref key_dat);
 
-            KeyGenerator.KeyGenerator kdk = new KeyGenerator.KeyGenerator(key_dat, _keygenerator, salt, _iterations);
+            KeyGenerator.KeyGenerator generator = new KeyGenerator.KeyGenerator(key_dat, _keygenerator, salt, _iterations);
 
-            kdk.InitializeKey(ref KEY, ref IV);
+            generator.InitializeKey(ref KEY, ref IV);
 
             XorIV(transformation, ref IV);
 
-            byte[] fin = AppendCDBReader(newdata2, decompressLength, newdata2.Length);
+            byte[] fin = AppendCDBReader(newdata2, paddingLength, newdata2.Length);
 
             return fin;
         }
@@ -393,13 +393,13 @@ namespace CDBCompiler
             }
         }
 
-        private void tAlgorithm(ref byte[] b)
+        private void TransposeBits(ref byte[] b)
         {
-            bool[] boo = new bool[b.Length * 8];
+            bool[] bits = new bool[b.Length * 8];
 
-            bool[] trans = new bool[b.Length * 8];
+            bool[] transposed = new bool[b.Length * 8];
 
-            bool[,] chr = new bool[32, boo.Length / 32];
+            bool[,] matrix = new bool[32, bits.Length / 32];
 
             int i = 0;
             int j = 0;
@@ -407,21 +407,21 @@ namespace CDBCompiler
 
             foreach (byte bb in b)
             {
-                boo[i] = (bb & 0x1) != 0;
-                boo[i + 1] = (bb & 0x2) != 0;
-                boo[i + 2] = (bb & 0x4) != 0;
-                boo[i + 3] = (bb & 0x8) != 0;
-                boo[i + 4] = (bb & 0x10) != 0;
-                boo[i + 5] = (bb & 0x20) != 0;
-                boo[i + 6] = (bb & 0x40) != 0;
-                boo[i + 7] = (bb & 0x80) != 0;
+                bits[i] = (bb & 0x1) != 0;
+                bits[i + 1] = (bb & 0x2) != 0;
+                bits[i + 2] = (bb & 0x4) != 0;
+                bits[i + 3] = (bb & 0x8) != 0;
+                bits[i + 4] = (bb & 0x10) != 0;
+                bits[i + 5] = (bb & 0x20) != 0;
+                bits[i + 6] = (bb & 0x40) != 0;
+                bits[i + 7] = (bb & 0x80) != 0;
                 i += 8;
             }
             i = 0;
             j = 0;
-            foreach (bool boo1 in boo)
+            foreach (bool bit in bits)
             {
-                chr[i, j] = boo1;
+                matrix[i, j] = bit;
                 i++;
                 if (i == 32)
                 {
@@ -433,19 +433,19 @@ namespace CDBCompiler
             c = 0;
             i = 0;
             j = 0;
-            foreach (bool boo1 in boo)
+            foreach (bool bit in bits)
             {
-                trans[c] = chr[i, j];
+                transposed[c] = matrix[i, j];
                 c++;
                 j++;
-                if (j == boo.Length / 32)
+                if (j == bits.Length / 32)
                 {
                     i++;
                     j = 0;
                 }
             }
 
-            BitArray barray = new BitArray(trans);
+            BitArray barray = new BitArray(transposed);
 
             byte[] data = new byte[barray.Length / 8];
             barray.CopyTo(data, 0);

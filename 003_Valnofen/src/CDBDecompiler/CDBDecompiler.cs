@@ -48,7 +48,7 @@ namespace CDBDecompiler
 
             byte[] KEY = genkey.GenerateKey(ref key_iv);
 
-            byte[] RIJ_KEY = new byte[256];
+            byte[] RC4_KEY = new byte[256];
             byte[] HC_KEY = new byte[32];
             byte[] HC_IV = new byte[56];
             byte[] VMPC_KEY = new byte[768];
@@ -59,9 +59,9 @@ namespace CDBDecompiler
 
             int j = 0;
 
-            for (int i = 0; i != RIJ_KEY.Length; i++)
+            for (int i = 0; i != RC4_KEY.Length; i++)
             {
-                RIJ_KEY[i] = KEY[j];
+                RC4_KEY[i] = KEY[j];
                 j++;
 
             }
@@ -101,13 +101,13 @@ namespace CDBDecompiler
                 j++;
             }
 
-            Org.BouncyCastle.Crypto.Engines.RC4Engine rij = new Org.BouncyCastle.Crypto.Engines.RC4Engine();
+            Org.BouncyCastle.Crypto.Engines.RC4Engine rc4 = new Org.BouncyCastle.Crypto.Engines.RC4Engine();
             Org.BouncyCastle.Crypto.Engines.HC256Engine hc = new Org.BouncyCastle.Crypto.Engines.HC256Engine();
             Org.BouncyCastle.Crypto.Engines.VmpcKsa3Engine vmpc = new Org.BouncyCastle.Crypto.Engines.VmpcKsa3Engine();
             Org.BouncyCastle.Crypto.Engines.IsaacEngine isaac = new Org.BouncyCastle.Crypto.Engines.IsaacEngine();
             Org.BouncyCastle.Crypto.Engines.Salsa20Engine sls = new Org.BouncyCastle.Crypto.Engines.Salsa20Engine();
 
-            rij.Init(true, new Org.BouncyCastle.Crypto.Parameters.KeyParameter(RIJ_KEY));
+            rc4.Init(true, new Org.BouncyCastle.Crypto.Parameters.KeyParameter(RC4_KEY));
             hc.Init(true, new Org.BouncyCastle.Crypto.Parameters.ParametersWithIV(new Org.BouncyCastle.Crypto.Parameters.KeyParameter(HC_KEY), HC_IV));
             vmpc.Init(true, new Org.BouncyCastle.Crypto.Parameters.ParametersWithIV(new Org.BouncyCastle.Crypto.Parameters.KeyParameter(VMPC_KEY), VMPC_IV));
             isaac.Init(true, new Org.BouncyCastle.Crypto.Parameters.KeyParameter(ISA_KEY));
@@ -117,7 +117,7 @@ namespace CDBDecompiler
 
             foreach (byte bb in b)
             {
-                byte r = rij.ReturnByte(0x00);
+                byte r = rc4.ReturnByte(0x00);
                 byte h = hc.ReturnByte(0x00);
                 byte v = vmpc.ReturnByte(0x00);
                 byte s = isaac.ReturnByte(0x00);
@@ -141,42 +141,42 @@ namespace CDBDecompiler
 
             kl = 0;
 
-            int ai = 0;
-            int ci = 0;
-            int kli = 0;
+            int cursor = 0;
+            int dataLength = 0;
+            int paddingLength = 0;
 
             Array.Reverse(_cdb);
 
             do
             {
-                ci += _cdb[ai];
-                ai++;
+                dataLength += _cdb[cursor];
+                cursor++;
 
-            } while (_cdb[ai] != 0x80);
-            ai++;
-            for (; _cdb[ai] != 0x80; ai++)
+            } while (_cdb[cursor] != 0x80);
+            cursor++;
+            for (; _cdb[cursor] != 0x80; cursor++)
             {
-                kli += _cdb[ai];
+                paddingLength += _cdb[cursor];
 
             }
-            decompstream = new byte[ci];
-            int fff = _cdb.Length - ci;
-            for (int iii = fff; iii < _cdb.Length; iii++)
+            decompstream = new byte[dataLength];
+            int start = _cdb.Length - dataLength;
+            for (int i = start; i < _cdb.Length; i++)
             {
-                decompstream[iii - fff] = _cdb[iii];
+                decompstream[i - start] = _cdb[i];
             }
             Array.Reverse(decompstream);
 
             ProcessEncryption(ref decompstream, ref key_iv);
 
-            tAlgorithm(ref decompstream);
+            TransposeBits(ref decompstream);
 
             bc = (byte)(decompstream[0] - 129);
             cm = (byte)(decompstream[1] - 155);
             keyGenerator = (byte)(decompstream[2] - 167);
             ps = (byte)(decompstream[3] - 185);
 
-            int h = 0;
+            int saltLength = 0;
 
             int j = 4;
 
@@ -195,7 +195,7 @@ namespace CDBDecompiler
                 if (decompstream[j] == 0x80)
                     break;
 
-                h += decompstream[j];
+                saltLength += decompstream[j];
                 j++;
             } while (true);
             j++;
@@ -211,21 +211,21 @@ namespace CDBDecompiler
             j++;
 
             int end = j;
-            byte[] salt_b = new byte[h];
-            for (int i1 = end; i1 < h + end; i1++)
+            byte[] salt = new byte[saltLength];
+            for (int i1 = end; i1 < saltLength + end; i1++)
             {
-                salt_b[i1 - end] = decompstream[i1];
+                salt[i1 - end] = decompstream[i1];
                 j++;
             }
             end = j;
-            for (int i1 = end; i1 < 1024 + end; i1++)
+            for (int i1 = end; i1 < transformation.Length + end; i1++)
             {
                 transformation[i1 - end] = decompstream[i1];
                 j++;
             }
-            KeyGenerator.KeyGenerator kf = new KeyGenerator.KeyGenerator(key_iv, keyGenerator, salt_b, iterations);
+            KeyGenerator.KeyGenerator generator = new KeyGenerator.KeyGenerator(key_iv, keyGenerator, salt, iterations);
 
-            kf.InitializeKey(ref KEY, ref IV);
+            generator.InitializeKey(ref KEY, ref IV);
 
             XorIV(transformation, ref IV);
 
@@ -244,13 +244,13 @@ namespace CDBDecompiler
                 }
             }
         }
-        public void tAlgorithm(ref byte[] b)
+        public void TransposeBits(ref byte[] b)
         {
-            bool[] boo = new bool[b.Length * 8];
+            bool[] bits = new bool[b.Length * 8];
 
-            bool[] trans = new bool[b.Length * 8];
+            bool[] transposed = new bool[b.Length * 8];
 
-            bool[,] chr = new bool[32, boo.Length / 32];
+            bool[,] matrix = new bool[32, bits.Length / 32];
 
             int i = 0;
             int j = 0;
@@ -258,26 +258,26 @@ namespace CDBDecompiler
 
             foreach (byte bb in b)
             {
-                boo[i] = (bb & 0x1) != 0;
-                boo[i + 1] = (bb & 0x2) != 0;
-                boo[i + 2] = (bb & 0x4) != 0;
-                boo[i + 3] = (bb & 0x8) != 0;
-                boo[i + 4] = (bb & 0x10) != 0;
-                boo[i + 5] = (bb & 0x20) != 0;
-                boo[i + 6] = (bb & 0x40) != 0;
-                boo[i + 7] = (bb & 0x80) != 0;
+                bits[i] = (bb & 0x1) != 0;
+                bits[i + 1] = (bb & 0x2) != 0;
+                bits[i + 2] = (bb & 0x4) != 0;
+                bits[i + 3] = (bb & 0x8) != 0;
+                bits[i + 4] = (bb & 0x10) != 0;
+                bits[i + 5] = (bb & 0x20) != 0;
+                bits[i + 6] = (bb & 0x40) != 0;
+                bits[i + 7] = (bb & 0x80) != 0;
                 i += 8;
             }
 
             c = 0;
             i = 0;
             j = 0;
-            foreach (bool boo1 in boo)
+            foreach (bool bit in bits)
             {
-                chr[i, j] = boo[c];
+                matrix[i, j] = bits[c];
                 c++;
                 j++;
-                if (j == boo.Length / 32)
+                if (j == bits.Length / 32)
                 {
                     i++;
                     j = 0;
@@ -287,9 +287,9 @@ namespace CDBDecompiler
             i = 0;
             j = 0;
             c = 0;
-            foreach (bool boo1 in boo)
+            foreach (bool bit in bits)
             {
-                trans[c] = chr[i, j];
+                transposed[c] = matrix[i, j];
                 i++;
                 c++;
                 if (i == 32)
@@ -300,7 +300,7 @@ namespace CDBDecompiler
             }
 
 
-            BitArray barray = new BitArray(trans);
+            BitArray barray = new BitArray(transposed);
 
             byte[] data = new byte[barray.Length / 8];
             barray.CopyTo(data, 0);
