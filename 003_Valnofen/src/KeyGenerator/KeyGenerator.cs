@@ -29,46 +29,46 @@ namespace KeyGenerator
             key = new byte[1024];
             iv = new byte[1024];
             byte[] Input = (byte[])_input;
-            int out1l = getKG_outputl();
-            int q = 0;
+            int hashLength = GetHashLength();
+            int offset = 0;
             do
             {
                 byte[] tc = null;
-                if (((2 * 1024) % out1l != 0) && (q < out1l))
+                if (((2 * 1024) % hashLength != 0) && (offset < hashLength))
                 {
-                    tc = new byte[out1l + (2 * 1024) % out1l];
-                    for (int i = q; i < q + out1l + (2 * 1024) % out1l; i++)
+                    tc = new byte[hashLength + (2 * 1024) % hashLength];
+                    for (int i = offset; i < offset + hashLength + (2 * 1024) % hashLength; i++)
                     {
-                        tc[i - q] = Input[i];
+                        tc[i - offset] = Input[i];
                     }
-                    q += (2 * 1024) % out1l;
+                    offset += (2 * 1024) % hashLength;
                 }
                 else
                 {
-                    tc = new byte[out1l];
-                    for (int i = q; i < q + out1l; i++)
+                    tc = new byte[hashLength];
+                    for (int i = offset; i < offset + hashLength; i++)
                     {
-                        tc[i - q] = Input[i];
+                        tc[i - offset] = Input[i];
                     }
                 }
                 byte[] tc1 = null;
                 byte[] tc2 = null;
-                if (((2 * 1024) % out1l != 0) && (q < out1l))
+                if (((2 * 1024) % hashLength != 0) && (offset < hashLength))
                 {
-                    tc1 = new byte[out1l];
-                    tc2 = new byte[(2 * 1024) % out1l];
-                    for (int i = 0; i < out1l; i++)
+                    tc1 = new byte[hashLength];
+                    tc2 = new byte[(2 * 1024) % hashLength];
+                    for (int i = 0; i < hashLength; i++)
                     {
                         tc1[i] = tc[i];
                     }
-                    for (int i = out1l; i < out1l + (2 * 1024) % out1l; i++)
+                    for (int i = hashLength; i < hashLength + (2 * 1024) % hashLength; i++)
                     {
-                        tc2[i - out1l] = tc[i];
+                        tc2[i - hashLength] = tc[i];
                     }
                 }
                 for (uint i = 0; i != _iterations + 1; i++)
                 {
-                    if (((2 * 1024) % out1l != 0) && (q < out1l))
+                    if (((2 * 1024) % hashLength != 0) && (offset < hashLength))
                     {
                         tc1 = ReturnHashValue(_hashalgorithm, CreateKey(tc1));
                         tc2 = ReturnHashValue(_hashalgorithm, CreateKey(tc1));
@@ -78,26 +78,26 @@ namespace KeyGenerator
                         tc = ReturnHashValue(_hashalgorithm, CreateKey(tc));
                     }
                 }
-                if (((2 * 1024) % out1l != 0) && (q < out1l))
+                if (((2 * 1024) % hashLength != 0) && (offset < hashLength))
                 {
-                    for (int i = 0; i < out1l; i++)
+                    for (int i = 0; i < hashLength; i++)
                     {
                         Input[i] = tc1[i];
                     }
-                    for (int i = out1l; i < out1l + (2 * 1024) % out1l; i++)
+                    for (int i = hashLength; i < hashLength + (2 * 1024) % hashLength; i++)
                     {
-                        Input[i] = tc2[i - out1l];
+                        Input[i] = tc2[i - hashLength];
                     }
                 }
                 else
                 {
-                    for (int i = q; i < q + out1l; i++)
+                    for (int i = offset; i < offset + hashLength; i++)
                     {
-                        Input[i] = tc[i - q];
+                        Input[i] = tc[i - offset];
                     }
                 }
-                q += out1l;
-            } while (q != 2 * 1024);
+                offset += hashLength;
+            } while (offset != 2 * 1024);
             _ctr[2] = 0;
             for (int i = 0; i != 2 * 1024 + 1; i++)
             {
@@ -119,7 +119,7 @@ namespace KeyGenerator
                 PerformKS_Rounds_1024(ref iv, 1);
             }
         }
-        public int getKG_outputl()
+        public int GetHashLength()
         {
             byte[] test = new byte[8];
             return ReturnHashValue(_hashalgorithm, test).Length;

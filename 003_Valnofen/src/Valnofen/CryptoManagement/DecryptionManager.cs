@@ -58,19 +58,19 @@ namespace Valnofen.CryptoManagement
 
             if (_blockcipher)
             {
-                BlockCipher.BlockCipher cdb_decompiled = new BlockCipher.BlockCipher(bc, cm, ps);
-                var _engine = cdb_decompiled.CreateCipher();
-                bcEngine = new BCSK_Cryptography.BCSK_Cryptography(_engine);
-                AdjustKey(ref key, ref iv, kl, (ushort) _engine.GetBlockSize());
+                BlockCipher.BlockCipher blockCipher = new BlockCipher.BlockCipher(bc, cm, ps);
+                var engine = blockCipher.CreateCipher();
+                bcEngine = new BCSK_Cryptography.BCSK_Cryptography(engine);
+                AdjustKey(ref key, ref iv, kl, (ushort) engine.GetBlockSize());
                 bcEngine.InitializeKey(false, key, iv);
             }
             else
             {
                 bc = (byte)(bc - 20);
-                StreamCipher.StreamCipher cdb_decompiled = new StreamCipher.StreamCipher(bc);
-                var _engine = cdb_decompiled.CreateCipher();
-                scEngine = new SCSK_Cryptography.SCSK_Cryptography(_engine);
-                AdjustKey(ref key, ref iv, kl, GetIVSize(_engine));
+                StreamCipher.StreamCipher streamCipher = new StreamCipher.StreamCipher(bc);
+                var engine = streamCipher.CreateCipher();
+                scEngine = new SCSK_Cryptography.SCSK_Cryptography(engine);
+                AdjustKey(ref key, ref iv, kl, GetIVSize(engine));
                 scEngine.InitializeKey(false, key, iv);
             }
         }
