@@ -230,12 +230,12 @@ namespace Valnofen.CryptoManagement
 
             Array.Reverse(cdb);
 
-            int de = 0;
+            int dataLength = 0;
             int cursor = 0;
             while (true)
             {
                 if (cdb[cursor] == 0x80) break;
-                de = de + (cdb[cursor]);
+                dataLength = dataLength + (cdb[cursor]);
                 cursor++;
             }
 
@@ -247,7 +247,7 @@ namespace Valnofen.CryptoManagement
             }
 
             cursor++;
-            long length = de + cursor;
+            long length = dataLength + cursor;
             byte[] temp = new byte[length];
             for (int i = 0; i < temp.Length; i++) temp[i] = cdb[i];
             cdb = temp;

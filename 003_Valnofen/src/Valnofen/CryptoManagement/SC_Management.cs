@@ -179,56 +179,56 @@ namespace Valnofen.CryptoManagement
         {
             var f = new FileInfo(filename);
             int blocksize = 4096;
-            var ba = new byte[blocksize];
+            var cdb = new byte[blocksize];
             int readblock;
             using (var fs = new FileStream(filename, FileMode.Open))
             {
                 if (blocksize > f.Length)
                 {
                     blocksize = (int)f.Length;
-                    ba = new byte[blocksize];
+                    cdb = new byte[blocksize];
                 }
                 fs.Position = f.Length - blocksize;
                 readblock = 0;
 
                 do
                 {
-                    readblock = readblock + fs.Read(ba, readblock, blocksize - readblock);
+                    readblock = readblock + fs.Read(cdb, readblock, blocksize - readblock);
                 } while (readblock != blocksize && fs.Position != fs.Length);
             }
 
-            Array.Reverse(ba);
-            int i1 = 0; int j1 = 0;
+            Array.Reverse(cdb);
+            int dataLength = 0; int cursor = 0;
             while (true)
             {
-                if (ba[j1] == 128)
+                if (cdb[cursor] == 128)
                     break;
 
-                i1 = i1 + ba[j1];
-                j1++;
+                dataLength = dataLength + cdb[cursor];
+                cursor++;
             }
 
-            j1++;
+            cursor++;
             while (true)
             {
-                if (ba[j1] == 128)
+                if (cdb[cursor] == 128)
                     break;
-                j1++;
+                cursor++;
             }
-            j1++;
-            long endpoint = i1 + j1;
-            var ba1 = new byte[endpoint];
-            int k2;
-            for (k2 = 0; k2 < ba1.Length; k2++)
+            cursor++;
+            long length = dataLength + cursor;
+            var temp = new byte[length];
+            int i;
+            for (i = 0; i < temp.Length; i++)
             {
-                ba1[k2] = ba[k2];
+                temp[i] = cdb[i];
             }
 
-            ba = ba1;
-            Array.Reverse(ba);
-            var decompiler = new CDBDecompiler.CDBDecompiler(ba, pw);
+            cdb = temp;
+            Array.Reverse(cdb);
+            var decompiler = new CDBDecompiler.CDBDecompiler(cdb, pw);
             decompiler.Decompile(ref bc, ref cm, ref ps, ref kl, ref key, ref iv);
-            return (uint)endpoint;
+            return (uint)length;
         }
     }
 }
