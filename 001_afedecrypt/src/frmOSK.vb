@@ -68,7 +68,7 @@ Public Class frmOSK
 
     End Sub
 
-    Private Sub _chkDisplayPassword_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _chkDisplayPassword.CheckedChanged, _chkDisplayPassword.CheckedChanged
+    Private Sub _chkDisplayPassword_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _chkDisplayPassword.CheckedChanged
 
         ' Handles the selection of the password display
         If _chkDisplayPassword.Checked Then
@@ -377,7 +377,7 @@ Public Class frmOSK
 
     Private Sub MyBase_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         ' Handles the MouseDown action on the form
-        Application.DoEvents() : ReleaseCapture() : SendMessage(Me.Handle, &HA1, 2, 0&)
+        Application.DoEvents() : ReleaseCapture() : SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0&)
     End Sub
 
     ''' <summary>
@@ -386,7 +386,7 @@ Public Class frmOSK
     ''' </summary>
     Private Sub _pnlBottom_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _pnlBottom.MouseDown
         ' Handles the MouseDown action on the panel
-        Application.DoEvents() : ReleaseCapture() : SendMessage(Me.Handle, &HA1, 2, 0&)
+        Application.DoEvents() : ReleaseCapture() : SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0&)
     End Sub
 
     ''' <summary>
@@ -394,7 +394,7 @@ Public Class frmOSK
     ''' </summary>
     Private Sub _lblAbout_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _lblAbout.MouseDown
         ' Handles the MouseDown action on the label
-        Application.DoEvents() : ReleaseCapture() : SendMessage(Me.Handle, &HA1, 2, 0&)
+        Application.DoEvents() : ReleaseCapture() : SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0&)
     End Sub
 
     Private Sub _lnkWebsite_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _lnkWebsite.LinkClicked

@@ -136,9 +136,9 @@ Public Class frmUSBToken
 
         ''Trigger move operation using SendMessage
         ReleaseCapture()
-        ' &HA1 is WM_NCLBUTTONDOWN and 2 is HTCAPTION, so a press here drags the window as if on
-        ' its title bar. ReleaseCapture must come first or the control keeps the mouse.
-        SendMessage(Me.Handle, &HA1, New IntPtr(2), New IntPtr(0))
+        ' WM_NCLBUTTONDOWN on HT_CAPTION makes a press here drag the window as if on its title bar.
+        ' ReleaseCapture must come first or the control keeps the mouse.
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, New IntPtr(HT_CAPTION), New IntPtr(0))
 
     End Sub
 
@@ -148,7 +148,7 @@ Public Class frmUSBToken
 
         ''Trigger move operation using SendMessage
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, New IntPtr(2), New IntPtr(0))
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, New IntPtr(HT_CAPTION), New IntPtr(0))
 
 
     End Sub
@@ -160,7 +160,7 @@ Public Class frmUSBToken
 
         ''Trigger move operation using SendMessage
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, New IntPtr(2), New IntPtr(0))
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, New IntPtr(HT_CAPTION), New IntPtr(0))
 
     End Sub
 End Class
