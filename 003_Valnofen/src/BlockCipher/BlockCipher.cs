@@ -2,6 +2,7 @@ using Org.BouncyCastle.Crypto;
 using Org.BouncyCastle.Crypto.Engines;
 using Org.BouncyCastle.Crypto.Modes;
 using Org.BouncyCastle.Crypto.Paddings;
+using Valnofen.CryptoManagement;
 
 namespace BlockCipher
 {
@@ -41,86 +42,86 @@ namespace BlockCipher
 
             int feedbackblocksize = 8; // In bits.
 
-            switch (_blockcipher) // Block Cipher Selection
+            switch ((BlockCipherEngine)_blockcipher) // Block Cipher Selection
             {
-                case 0: // AES Block Cipher
+                case BlockCipherEngine.AES: // AES Block Cipher
                     BlockCipherMethod = new AesEngine();
                     break;
 
-                case 1: // AES Light-Weight Block Cipher
+                case BlockCipherEngine.AESLite: // AES Light-Weight Block Cipher
                     BlockCipherMethod = new AesLightEngine();
                     break;
 
-                case 2: //Blowfish Block Cipher
+                case BlockCipherEngine.Blowfish: //Blowfish Block Cipher
                     BlockCipherMethod = new BlowfishEngine();
                     break;
 
-                case 3: // Camellia Block Cipher
+                case BlockCipherEngine.Camellia: // Camellia Block Cipher
                     BlockCipherMethod = new CamelliaEngine();
                     break;
 
-                case 4: // Camellia Light-Weight Block Cipher
+                case BlockCipherEngine.CamelliaLite: // Camellia Light-Weight Block Cipher
                     BlockCipherMethod = new CamelliaLightEngine();
                     break;
 
-                case 5: // Cast5 Block Cipher
+                case BlockCipherEngine.CAST5: // Cast5 Block Cipher
                     BlockCipherMethod = new Cast5Engine();
                     break;
 
-                case 6: // Cast6 Block Cipher
+                case BlockCipherEngine.CAST6: // Cast6 Block Cipher
                     BlockCipherMethod = new Cast6Engine();
                     break;
 
-                case 7: // DES Block Cipher using Single Key Block.
+                case BlockCipherEngine.DES: // DES Block Cipher using Single Key Block.
                     BlockCipherMethod = new DesEngine();
                     break;
 
-                case 8: // DES Block Cipher using Multiple Key Blocks.
+                case BlockCipherEngine.TripleDES: // DES Block Cipher using Multiple Key Blocks.
                     BlockCipherMethod = new DesEdeEngine();
                     break;
 
-                case 9: // GOST28147 Block Cipher 
+                case BlockCipherEngine.GOST28147: // GOST28147 Block Cipher 
                     BlockCipherMethod = new Gost28147Engine();
                     break;
 
-                case 10: // NOEKEON Block Cipher 
+                case BlockCipherEngine.Noekeon: // NOEKEON Block Cipher 
                     BlockCipherMethod = new NoekeonEngine();
                     break;
 
-                case 11: // RC2 Block Cipher 
+                case BlockCipherEngine.RC2: // RC2 Block Cipher 
                     BlockCipherMethod = new RC2Engine();
                     break;
 
-                case 12: // RC5-32 Block Cipher 
+                case BlockCipherEngine.RC532: // RC5-32 Block Cipher 
                     BlockCipherMethod = new RC532Engine();
                     break;
 
-                case 13: // RC6 Block Cipher 
+                case BlockCipherEngine.RC6: // RC6 Block Cipher 
                     BlockCipherMethod = new RC6Engine();
                     break;
 
-                case 14: // SEED Block Cipher 
+                case BlockCipherEngine.SEED: // SEED Block Cipher 
                     BlockCipherMethod = new SeedEngine();
                     break;
 
-                case 15: // Serpent Block Cipher 
+                case BlockCipherEngine.Serpent: // Serpent Block Cipher 
                     BlockCipherMethod = new SerpentEngine();
                     break;
 
-                case 16: // Skipjack Block Cipher 
+                case BlockCipherEngine.Skipjack: // Skipjack Block Cipher 
                     BlockCipherMethod = new SkipjackEngine();
                     break;
              
-                case 17: // TEA Block Cipher 
+                case BlockCipherEngine.TEA: // TEA Block Cipher 
                     BlockCipherMethod = new TeaEngine();
                     break;
              
-                case 18: // XTEA Block Cipher 
+                case BlockCipherEngine.XTEA: // XTEA Block Cipher 
                     BlockCipherMethod = new XteaEngine();
                     break;
 
 
-                case 19: // Twofish Block Cipher 
+                case BlockCipherEngine.Twofish: // Twofish Block Cipher 
                     BlockCipherMethod = new TwofishEngine();
                     break;
 
@@ -129,58 +130,58 @@ namespace BlockCipher
                     break;
             }
 
-            switch (_paddingscheme) // Padding Selection
+            switch ((BlockCipherPadding)_paddingscheme) // Padding Selection
             {
                 default:
                     CipherPaddingMethod = new Pkcs7Padding();
                     break;
 
-                case 1:
+                case BlockCipherPadding.ISO10126D2:
                     CipherPaddingMethod = new ISO10126d2Padding();
                     break;
 
-                case 2:
+                case BlockCipherPadding.ISO7816D4:
                     CipherPaddingMethod = new ISO7816d4Padding();
                     break;
 
-                case 3:
+                case BlockCipherPadding.X923:
                     CipherPaddingMethod = new X923Padding();
                     break;
 
-                case 4:
+                case BlockCipherPadding.TBC:
                     CipherPaddingMethod = new TbcPadding();
                     break;
 
-                case 5:
+                case BlockCipherPadding.ZeroByte:
                     CipherPaddingMethod = new ZeroBytePadding();
                     break;
             }
 
             feedbackblocksize = BlockCipherMethod.GetBlockSize()*8;
 
-            switch (_ciphermode) // Cipher Mode Selection
+            switch ((BlockCipherMode)_ciphermode) // Cipher Mode Selection
             {
-                case 0:
+                case BlockCipherMode.CBC:
                     cipher = new PaddedBufferedBlockCipher(new CbcBlockCipher(BlockCipherMethod), CipherPaddingMethod);
                     break;
 
-                case 1:
+                case BlockCipherMode.CFB:
                     cipher = new PaddedBufferedBlockCipher(new CfbBlockCipher(BlockCipherMethod, feedbackblocksize), CipherPaddingMethod);
                     break;
 
-                case 2:
+                case BlockCipherMode.OFB:
                     cipher = new PaddedBufferedBlockCipher(new OfbBlockCipher(BlockCipherMethod, feedbackblocksize), CipherPaddingMethod);
                     break;
 
-                case 3:
+                case BlockCipherMode.SIC:
                     cipher = new PaddedBufferedBlockCipher(new SicBlockCipher(BlockCipherMethod), CipherPaddingMethod);
                     break;
 
-                case 4:
+                case BlockCipherMode.OpenPGPCFB:
                     cipher = new PaddedBufferedBlockCipher(new OpenPgpCfbBlockCipher(BlockCipherMethod), CipherPaddingMethod);
                     break;
 
-                case 5:
+                case BlockCipherMode.GOFB:
                     cipher = new PaddedBufferedBlockCipher(new GOfbBlockCipher(BlockCipherMethod), CipherPaddingMethod);
                     break;
 

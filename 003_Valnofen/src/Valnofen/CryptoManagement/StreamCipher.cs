@@ -1,5 +1,6 @@
 using Org.BouncyCastle.Crypto;
 using Org.BouncyCastle.Crypto.Engines;
+using Valnofen.CryptoManagement;
 
 namespace Valnofen.CryptoManagement
 {
@@ -51,24 +52,24 @@ namespace StreamCipher
         public IStreamCipher CreateCipher()
         {
             IStreamCipher c = null;
-            switch (_streamcipher)
+            switch ((StreamCipherEngine)_streamcipher)
             {
-                case 0:
+                case StreamCipherEngine.RC4:
                     c = new RC4Engine();
                     break;
-                case 1:
+                case StreamCipherEngine.HC128:
                     c = new HC128Engine();
                     break;
-                case 2:
+                case StreamCipherEngine.HC256:
                     c = new HC256Engine();
                     break;
-                case 3:
+                case StreamCipherEngine.VmpcKsa3:
                     c = new VmpcKsa3Engine();
                     break;
-                case 4:
+                case StreamCipherEngine.Vmpc:
                     c = new VmpcEngine();
                     break;
-                case 5:
+                case StreamCipherEngine.Isaac:
                     c = new IsaacEngine();
                     break;
                 default:
