@@ -1,15 +1,12 @@
 Imports System
 Imports System.Security.Cryptography
-Imports XCrypt
 Imports System.IO
 Imports System.Security.AccessControl
-Imports JacksonSoft
 Imports System.Net.Mail
 Imports System.Threading.Thread
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Management
 Imports Ionic.Zip
-Imports CryptoManager
 Imports afe_encrypt.modSearchDir
 Imports ComponentFactory.Krypton.Toolkit
 

@@ -3,7 +3,6 @@ Imports System.Environment
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports Ionic.Zip
-Imports afe_encrypt.clsBlockCipherHelper
 
 Partial Public Class frmWizard
     Inherits KryptonForm
