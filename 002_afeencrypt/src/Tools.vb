@@ -600,8 +600,6 @@ Module modString
     Public Function UnObfuscateString(ByVal sInput As String) As String
 
         Dim sOutput As String = ""
-        Dim DecodeTemp_item1 As String = ""
-        Dim DecodeTemp_item2 As String = ""
 
         Dim iLen As Integer = 0
         Dim iOdd As Integer = 0

@@ -18,7 +18,6 @@ Public Class clsAppendDecryptionInfo
             RijndaelAlg.Mode = CipherMode.ECB
             Dim encryptor As ICryptoTransform = RijndaelAlg.CreateEncryptor()
             Dim plainbyte() As Byte = System.Text.Encoding.ASCII.GetBytes(strcbdhdr)
-            Dim enc As System.Text.Encoding = System.Text.Encoding.Default
             Dim encBlockByte() As Byte = encryptor.TransformFinalBlock(plainbyte, 0, plainbyte.Length)
             encrypt = Convert.ToBase64String(encBlockByte)
         Catch ex As Exception

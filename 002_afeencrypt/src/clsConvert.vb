@@ -18,7 +18,6 @@ Module clsConvert
                                                "Y", "Z"}
         Dim System As Long = 0
         Dim XP As Long
-        Dim part As Long
         For i = IBase36.Length - 1 To 0 Step -1
             XP = CLng(Math.Pow(36, IBase36.Length - 1 - i))
             If Base36.Contains(IBase36.Chars(i).ToString) Then

@@ -121,10 +121,6 @@ Public Class frmCreateCertificate
 
             'If the user pressed OK Then
             If myFileDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
-                'Filter index chosen by the user
-                Dim Index As Short
-                'Save the selected file Index into memory
-                Index = CShort(myFileDlg.FilterIndex)
                 'Save the selected file into memory
                 Dim file As String
                 file = myFileDlg.FileName
