@@ -88,6 +88,6 @@ Public Class frmAbout
         ReleaseCapture()
         ' The form and the header controls share this handler, so pressing the mouse on any of
         ' them sends the same message to the form's own handle.
-        SendMessage(Me.Handle, 161, CType(2, IntPtr), CType(0L, IntPtr))
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 End Class

@@ -385,7 +385,7 @@ Public Class frmAdvancedSettings
         ' Sends WM_NCLBUTTONDOWN with HTCAPTION, so dragging the bottom panel moves the form like
         ' its title bar. The mouse capture must be released first for the drag to take over.
         ReleaseCapture()
-        SendMessage(Handle, &HA1, 2, 0)
+        SendMessage(Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     Private Sub _cbxOTPCSP_SelectedIndexChanged(sender As Object, e As EventArgs) Handles _cbxOTPCSP.SelectedIndexChanged

@@ -146,6 +146,6 @@ Public Class frmCreateCertificate
         ReleaseCapture()
         ' One handler serves the panel and the three controls on it, so pressing the mouse
         ' anywhere in the header area sends this same message to the form's window.
-        SendMessage(Handle, 161, New IntPtr(2), New IntPtr(0L))
+        SendMessage(Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 End Class

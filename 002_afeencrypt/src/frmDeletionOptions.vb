@@ -121,7 +121,7 @@ Public Class frmDeletionOptions
         Application.DoEvents()
         ReleaseCapture()
         ' WM_NCLBUTTONDOWN on the caption lets the user drag the form by its header.
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
 End Class

@@ -390,22 +390,22 @@ Public Class frmKeySize
     Private Sub frmKeySize_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
     Private Sub _pnlBottom_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _pnlBottom.MouseDown
         Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
     Private Sub _lblDescription_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _lblDescription.MouseDown
         Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
     Private Sub _lblCurrentKeySize_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _lblCurrentKeySize.MouseDown
         Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     ''' <summary>

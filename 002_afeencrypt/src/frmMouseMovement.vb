@@ -57,13 +57,13 @@ Public Class frmMouseMovement
     Private Sub _pnlBottom_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles _pnlBottom.MouseDown
         Windows.Forms.Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, CType(2, IntPtr), CType(0, IntPtr))
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     Private Sub _lblProgress_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles _lblProgress.MouseDown
         Windows.Forms.Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, CType(2, IntPtr), CType(0, IntPtr))
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     Private Sub _pnlStep1_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles _pnlStep1.Paint

@@ -243,19 +243,19 @@ Public Class frmStart
     Private Sub frmStart_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     Private Sub _lblDescription_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _lblDescription.MouseDown
         Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     Private Sub _lblTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _lblTitle.MouseDown
         Application.DoEvents()
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     Private Sub frmStart_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
