@@ -5,7 +5,6 @@ Public Class clsAppendDecryptionInfo
     Public Shared Sub GetValidation(ByVal EA As Short, ByVal KS As Short, ByVal Mode As Short, ByVal PS As Short, ByVal HA As Short, ByVal KeyGenContents As String, ByVal Expiry As String, ByVal OutputFileName As String, ByVal CryptoLIB As String)
         Dim tmp As String
         tmp = EA.ToString & "#" & KS.ToString & "#" & Mode.ToString & "#" & PS.ToString & "#" & HA.ToString & "#" & Expiry & "#" & KeyGenContents
-        Dim strcbdhdr As String = tmp
         Dim RijndaelAlg As RijndaelManaged = New RijndaelManaged()
         Dim MD5Alg As MD5CryptoServiceProvider = New MD5CryptoServiceProvider()
         Dim encrypt As String = ""
@@ -17,7 +16,7 @@ Public Class clsAppendDecryptionInfo
             RijndaelAlg.Key = tmparray
             RijndaelAlg.Mode = CipherMode.ECB
             Dim encryptor As ICryptoTransform = RijndaelAlg.CreateEncryptor()
-            Dim plainbyte() As Byte = System.Text.Encoding.ASCII.GetBytes(strcbdhdr)
+            Dim plainbyte() As Byte = System.Text.Encoding.ASCII.GetBytes(tmp)
             Dim encBlockByte() As Byte = encryptor.TransformFinalBlock(plainbyte, 0, plainbyte.Length)
             encrypt = Convert.ToBase64String(encBlockByte)
         Catch ex As Exception

@@ -2200,7 +2200,6 @@ Public Class clsSecureDeletion
     Private Function RandomByte(Optional ByVal Minimo As Byte = 0, Optional ByVal Maximo As Byte = 255) As Byte
         ' Every result draws four fresh bytes from the shared cryptographic generator. A random
         ' pass over an N-byte file therefore reads 4N bytes from it.
-        Dim Resultado As Byte
         Dim Rango As Integer = CInt(Maximo) - CInt(Minimo)
         ' Equal or reversed bounds return Minimo without calling the generator.
         If Rango <= 0 Then Return Minimo
@@ -2210,8 +2209,7 @@ Public Class clsSecureDeletion
         ' to Minimo. The remainder is at most Rango, so the sum runs from Minimo to Maximo. For
         ' example, a UInt32 of 1000 with Minimo 65 and Maximo 90 gives Rango 25, 1000 Mod 26 = 12,
         ' and a result of 77.
-        Resultado = CType(CInt(Minimo) + CInt(BitConverter.ToUInt32(Aleatorio, 0) Mod CUInt(Rango + 1)), Byte)
-        Return Resultado
+        Return CType(CInt(Minimo) + CInt(BitConverter.ToUInt32(Aleatorio, 0) Mod CUInt(Rango + 1)), Byte)
     End Function
 
 #End Region

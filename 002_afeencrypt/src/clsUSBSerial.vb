@@ -9,12 +9,11 @@ Public Class clsUSBSerial
 
         Dim USBDeviceID As String = ""
         Dim raw As String = "Win32_LogicalDisk.DeviceID='"
-        Dim drives As String = DriveLetter
         Dim elements() As String
         Dim device As String
         Dim props, diskprop As ManagementObject
         ' WMI expects the drive as "E:", so a trailing backslash from "E:\" is dropped.
-        props = New ManagementObject(raw & drives.TrimEnd("\"c) & "'")
+        props = New ManagementObject(raw & DriveLetter.TrimEnd("\"c) & "'")
         For Each partition As ManagementObject In props.GetRelated("Win32_DiskPartition")
             For Each drive As ManagementObject In partition.GetRelated("Win32_DiskDrive")
                 Dim diskdrive As New ManagementClass("Win32_DiskDrive")
