@@ -304,13 +304,13 @@ Partial Public Class frmWizard
                 End Select
                 strOutputEncrypt = Filename
                 _txtOutput.Text = Filename
-                Dim hmm As New IO.FileInfo(Filename)
+                Dim OutputFile As New IO.FileInfo(Filename)
 
                 ' ".afeea" does not end with ".afe", so both extensions are tested. Either one
                 ' means a native archive, built first as a temporary file with the same name. For
                 ' example, "C:\Out\report.afeea" becomes "<AppData>\Temporary Files\report.afeea".
                 If Filename.EndsWith(".afe") Or Filename.EndsWith(".afeea") Then
-                    ArchiveToCreate = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Temporary Files\" & hmm.Name
+                    ArchiveToCreate = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Temporary Files\" & OutputFile.Name
                     If _kcmrbBlockCipher.Checked Then
                         frmAdvancedSettings._gbZEncryptionAlgorithm.Visible = False
                         frmAdvancedSettings._gbOTPEncryptionAlgorithm.Visible = False
@@ -362,7 +362,7 @@ Partial Public Class frmWizard
                 ElseIf Filename.EndsWith(".zip") Or Filename.EndsWith(".exe") Then
                     KryptonMessageBox.Show("Please Note: When saving information to an encrypted "".zip"" or "".exe"" file, a number of features are not compatible.", "Encryption Wizard", MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
 
-                    ArchiveToCreate = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Temporary Files\" & hmm.Name
+                    ArchiveToCreate = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Temporary Files\" & OutputFile.Name
 
                     frmAdvancedSettings._gbEncryptionAlgorithm_v4.Visible = False
                     frmAdvancedSettings._gbOTPEncryptionAlgorithm.Visible = False

@@ -9,10 +9,10 @@ Public Module modHashData
     ''' again, Rounds more times.
     ''' </summary>
     Public Function SHA512CSP_Text(ByVal Text As String, ByVal Rehash As Boolean, ByVal Rounds As Integer) As String
-        Dim Hash As String = HexOf(Encoding.UTF8.GetBytes(Text))
+        Dim Hash As String = Sha512Hex(Encoding.UTF8.GetBytes(Text))
         If Rehash Then
             For i As Integer = 1 To Rounds
-                Hash = HexOf(Encoding.UTF8.GetBytes(Hash))
+                Hash = Sha512Hex(Encoding.UTF8.GetBytes(Hash))
             Next
         End If
         Return Hash
@@ -27,7 +27,7 @@ Public Module modHashData
         End Using
     End Function
 
-    Private Function HexOf(ByVal Data As Byte()) As String
+    Private Function Sha512Hex(ByVal Data As Byte()) As String
         Return BitConverter.ToString(New SHA512CryptoServiceProvider().ComputeHash(Data)).Replace("-", "").ToLower()
     End Function
 
