@@ -398,7 +398,7 @@ Module modLoadAlgorithms
 
 End Module
 
-Module modResestUserSettings
+Module modResetUserSettings
     Public Sub RemoveSettings()
 
 
@@ -529,12 +529,12 @@ Module modSearchDir
 
     End Sub
 
-    Public Sub SecureRemove(ByVal Filneame As String)
+    Public Sub SecureRemove(ByVal Filename As String)
 
-        If File.Exists(Filneame) = False Then Exit Sub
+        If File.Exists(Filename) = False Then Exit Sub
 
         ' The contents are overwritten with zeros in place, down to the disk, before the file goes.
-        Dim objStream As New System.IO.FileStream(Filneame, FileMode.Open, FileAccess.Write)
+        Dim objStream As New System.IO.FileStream(Filename, FileMode.Open, FileAccess.Write)
         Dim Zeros(65535) As Byte
         Do While objStream.Position < objStream.Length
             objStream.Write(Zeros, 0, CInt(Math.Min(Zeros.Length, objStream.Length - objStream.Position)))
@@ -542,7 +542,7 @@ Module modSearchDir
         objStream.Flush(True)
 
         objStream.Close()
-        File.Delete(Filneame)
+        File.Delete(Filename)
 
     End Sub
 

@@ -8,7 +8,7 @@ Public Class frmAdvancedSettings
     Public Shared SYK As SymetricKeyType
     Private CSP_v4, CSP_OTP, ZipCSP, KeySize, CipherMode_v3, Ciphermode_v4, PaddingScheme_v3, PaddingScheme_v4, HashAlgorithm_v3, HashAlgorithm_v4, Compression, Method, Split As Int16
     Private Delete, Overwrite, WipeFreeSpace As Boolean
-    Private Iterationas, SaltLength As Short
+    Private Iterations, SaltLength As Short
 
     Public KeyStretchingEnabled As Boolean
     Private InternalcdbEnabled As Boolean
@@ -46,7 +46,7 @@ Public Class frmAdvancedSettings
         Delete = _chkDelete.Checked
         Overwrite = _chkOverwrite.Checked
         WipeFreeSpace = _chkWipeFreeSpace.Checked
-        Iterationas = CShort(_numKeyIterations.Value)
+        Iterations = CShort(_numKeyIterations.Value)
         SaltLength = CShort(_numSaltLegnth.Value)
         ' Paired with RestoreKeysizes on Cancel and SaveAlgorithmKeysizes on save.
         BackUpKeysizes()
@@ -91,7 +91,7 @@ Public Class frmAdvancedSettings
         _chkDelete.Checked = Delete
         _chkOverwrite.Checked = Overwrite
         _chkWipeFreeSpace.Checked = WipeFreeSpace
-        _numKeyIterations.Value = CType(Iterationas, Decimal)
+        _numKeyIterations.Value = CType(Iterations, Decimal)
         _numSaltLegnth.Value = CType(SaltLength, Decimal)
     End Sub
 
