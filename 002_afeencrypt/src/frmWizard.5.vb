@@ -31,7 +31,7 @@ Partial Public Class frmWizard
         ctol = False
         ' The paths frmStart gathered are listed as if they had been dropped on the list.
         If lstStart.Count > 0 Then
-            _lvFilesToEncrypt_DragDrop(_lbFiles, New DragEventArgs(New DataObject(DataFormats.FileDrop, lstStart.ToArray()), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+            _lbFiles_DragDrop(_lbFiles, New DragEventArgs(New DataObject(DataFormats.FileDrop, lstStart.ToArray()), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
         End If
         clsUpdateCheck.CheckForUpdates(True)
     End Sub

@@ -123,7 +123,7 @@ Partial Public Class frmWizard
         Return (False)
 
     End Function
-    Private Sub _lvFilesToEncrypt_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles _lbFiles.DragDrop, _pnlDD.DragDrop, _lblDDDescription.DragDrop, _lblDDHeader.DragDrop, _pbDDImg.DragDrop
+    Private Sub _lbFiles_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles _lbFiles.DragDrop, _pnlDD.DragDrop, _lblDDDescription.DragDrop, _lblDDHeader.DragDrop, _pbDDImg.DragDrop
         Dim duplicates As Boolean = False
         Try
             If e.Data.GetDataPresent(DataFormats.FileDrop) Then
@@ -194,7 +194,7 @@ Partial Public Class frmWizard
     ''' <summary>
     ''' Only file drops set an effect; other data keeps the default and the drop is refused.
     ''' </summary>
-    Private Sub _lvFilesToEncrypt_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles _lbFiles.DragOver, _pnlDD.DragOver, _lblDDDescription.DragOver, _lblDDHeader.DragOver, _pbDDImg.DragOver
+    Private Sub _lbFiles_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles _lbFiles.DragOver, _pnlDD.DragOver, _lblDDDescription.DragOver, _lblDDHeader.DragOver, _pbDDImg.DragOver
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.All
 

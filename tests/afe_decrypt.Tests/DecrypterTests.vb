@@ -35,7 +35,7 @@ Public Class DecrypterTests
         Directory.CreateDirectory(Path.Combine(Dir, "folder"))
         File.WriteAllText(Path.Combine(Dir, "folder", "a.txt"), "hello")
         Dim Drop As New DataObject(DataFormats.FileDrop, {Path.Combine(Dir, "folder")})
-        Raise(Wizard, "_lvFilesToEncrypt_DragDrop", New DragEventArgs(Drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+        Raise(Wizard, "_lbFiles_DragDrop", New DragEventArgs(Drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
         Raise(Wizard, "_btnNext_Click")
         Wizard._txtPassword.Text = Password
         Forms.frmAdvancedSettings._numKeyIterations.Value = 2

@@ -97,7 +97,7 @@ Public Class WizardTests
         File.WriteAllBytes(Path.Combine(Dir, "folder", "sub", "b.bin"), New Byte(70000) {})
         File.WriteAllText(Path.Combine(Dir, "doc.txt"), "single file")
         Dim Drop As New DataObject(DataFormats.FileDrop, {Path.Combine(Dir, "folder"), Path.Combine(Dir, "doc.txt")})
-        Raise(Wizard, "_lvFilesToEncrypt_DragDrop", New DragEventArgs(Drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+        Raise(Wizard, "_lbFiles_DragDrop", New DragEventArgs(Drop, 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
         Raise(Wizard, "_btnNext_Click")
         Wizard._txtPassword.Text = "pw"
         Forms.frmAdvancedSettings._numKeyIterations.Value = 2
@@ -199,7 +199,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub ADroppedDriveRootLeavesTheListUsable()
-        Raise(Wizard, "_lvFilesToEncrypt_DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {"/"}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+        Raise(Wizard, "_lbFiles_DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {"/"}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
         Assert.False(CBool(Wizard.GetType().GetMethod("CheckDuplicates", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Wizard, {Path.Combine(Dir, "doc.txt")})))
     End Sub
 
