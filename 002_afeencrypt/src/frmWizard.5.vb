@@ -28,7 +28,7 @@ Partial Public Class frmWizard
         Apply_UserOptions()
         ArrangeItems_step2()
         ' From here on a change of cipher type is the user's and is saved.
-        ctol = False
+        Loading = False
         ' The paths frmStart gathered are listed as if they had been dropped on the list.
         If lstStart.Count > 0 Then
             _lbFiles_DragDrop(_lbFiles, New DragEventArgs(New DataObject(DataFormats.FileDrop, lstStart.ToArray()), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
@@ -158,7 +158,7 @@ Partial Public Class frmWizard
             If Not Vernam And Not frmAdvancedSettings._ctc.TabPages.Contains(frmAdvancedSettings._tpPasswords) Then frmAdvancedSettings._ctc.TabPages.Add(frmAdvancedSettings._tpPasswords)
             _ctxtMenu.Close()
         End If
-        If ctol Then Exit Sub
+        If Loading Then Exit Sub
         Try
             Dim Settings As New clsAppSettings(clsAppSettings.Config.PrivateFile)
             Settings.SaveSetting("CipherType", (Not _kcmrbStreamCipher.Checked).ToString())

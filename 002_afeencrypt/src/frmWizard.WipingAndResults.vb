@@ -111,7 +111,7 @@ Partial Public Class frmWizard
             If Not frmAdvancedSettings._ctc.TabPages.Contains(frmAdvancedSettings._tpPasswords) Then frmAdvancedSettings._ctc.TabPages.Add(frmAdvancedSettings._tpPasswords)
             _ctxtMenu.Close()
         End If
-        If ctol Then Exit Sub
+        If Loading Then Exit Sub
         Try
             Dim Settings As New clsAppSettings(clsAppSettings.Config.PrivateFile)
             Settings.SaveSetting("CipherType", _kcmrbBlockCipher.Checked.ToString())

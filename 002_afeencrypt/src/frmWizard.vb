@@ -63,7 +63,7 @@ Partial Public Class frmWizard
 
     Private CurrentProcess As Boolean
 
-    Private ctol As Boolean = True
+    Private Loading As Boolean = True
 
     ''' <summary>
     ''' InitializeComponent creates and lays out every control declared above. None of them exist
